@@ -45,10 +45,10 @@ Public Class Form1
             Return
         End If
 
-        TWB.TWB_Open(m_hDev, Nothing, deviceNumber, TWB.TWB_OPEN_OPT.OPEN_DEFAULT)
+        TWB.TWB_Open(m_hDev, Nothing, deviceNumber, TWB.TWB_OPEN_OPT.IF_ANY Or TWB.TWB_OPEN_OPT.LIST_UPDATE)
         If (m_hDev <> IntPtr.Zero) Then
             status = Initialize()
-            If (status <> TWB.TW_STATUS.NO_ERROR) Then
+            If (status <> TWB.TW_STATUS.TW_OK) Then
                 ' A failed setup closes the handle again, leaving m_hDev zero and the connect
                 ' buttons enabled.
                 Disconnect_Click(Nothing, Nothing)
@@ -68,10 +68,10 @@ Public Class Form1
 
         Dim status As Integer
 
-        TWB.TWB_OpenByAddress(m_hDev, textAddress.Text, TWB.TWB_OPEN_OPT.OPEN_DEFAULT)
+        TWB.TWB_OpenByAddress(m_hDev, textAddress.Text, TWB.TWB_OPEN_OPT.IF_ANY Or TWB.TWB_OPEN_OPT.LIST_UPDATE)
         If (m_hDev <> IntPtr.Zero) Then
             status = Initialize()
-            If (status <> TWB.TW_STATUS.NO_ERROR) Then
+            If (status <> TWB.TW_STATUS.TW_OK) Then
                 Disconnect_Click(Nothing, Nothing)
                 MsgBox(GetErrMsg(status), MsgBoxStyle.Critical)
             Else
@@ -108,21 +108,21 @@ Public Class Form1
     Private Function Initialize() As Integer
 
         ' Needs an open handle and returns INVALID_PARAMETER without one.
-        If (m_hDev = IntPtr.Zero) Then Return TWB.TW_STATUS.INVALID_PARAMETER
+        If (m_hDev = IntPtr.Zero) Then Return TWB.TW_STATUS.TW_INVALID_PARAMETER
 
         Dim status As Integer
 
         status = TWB.TWB_Initialize(m_hDev, TWB.TWB_INIT_OPT.BUS)
-        If (status <> TWB.TW_STATUS.NO_ERROR) Then
+        If (status <> TWB.TW_STATUS.TW_OK) Then
             Return status
         End If
 
         status = TWB.TWB_BusEnableAddress(m_hDev, 3)
-        If (status <> TWB.TW_STATUS.NO_ERROR) Then
+        If (status <> TWB.TW_STATUS.TW_OK) Then
             Return status
         End If
 
-        Return TWB.TW_STATUS.NO_ERROR
+        Return TWB.TW_STATUS.TW_OK
 
     End Function
 
@@ -164,7 +164,7 @@ Public Class Form1
             ' Manual output uses the same address and length, so both modes drive the same four
             ' digits.
             status = TWB.TWB_PortBWrite(m_hDev, &HA00000, buf, 4, 1, 0)
-            If (status <> TWB.TW_STATUS.NO_ERROR) Then
+            If (status <> TWB.TW_STATUS.TW_OK) Then
                 Throw New ApplicationException(GetErrMsg(status))
             End If
             textCount.Text = (lngCount / 1000).ToString("0.0")
@@ -228,7 +228,7 @@ Public Class Form1
         Next
         buf(2) = buf(2) Or m_Pat7Seg(10)
         Dim status As Integer = TWB.TWB_PortBWrite(m_hDev, &HA00000, buf, 4, 1, 0)
-        If status <> TWB.TW_STATUS.NO_ERROR Then
+        If status <> TWB.TW_STATUS.TW_OK Then
             Disconnect_Click(Nothing, Nothing)
             MsgBox(GetErrMsg(status))
         End If

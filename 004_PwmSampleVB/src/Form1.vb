@@ -99,7 +99,7 @@ Public Class Form1
             Exit Sub
         End If
         ' Success is judged by m_hDev becoming non-zero, not by a return value.
-        TWB_Open(m_hDev, Nothing, uiNumber, TWB_OPEN_OPT.DEFAULT)
+        TWB_Open(m_hDev, Nothing, uiNumber, TWB_OPEN_OPT.IF_ANY Or TWB_OPEN_OPT.LIST_UPDATE)
         If m_hDev <> IntPtr.Zero Then
             'デバイスの初期化
             TWB_Initialize(m_hDev, TWB_INIT_OPT.ALL)
@@ -118,7 +118,7 @@ Public Class Form1
         '二重に開かない
         If m_hDev <> IntPtr.Zero Then Exit Sub
         'デバイスをオープン
-        TWB_OpenByAddress(m_hDev, textAddress.Text, TWB_OPEN_OPT.DEFAULT)
+        TWB_OpenByAddress(m_hDev, textAddress.Text, TWB_OPEN_OPT.IF_ANY Or TWB_OPEN_OPT.LIST_UPDATE)
         If m_hDev <> IntPtr.Zero Then
             'デバイスの初期化
             TWB_Initialize(m_hDev, TWB_INIT_OPT.ALL)

@@ -51,7 +51,7 @@ namespace PortSampleCS {
       TWB.Open(out m_hDev,
                null,
                wUint,
-               TWB.OPEN_OPT.IF_USB_AUTO | TWB.OPEN_OPT.IF_USB_BOOT_PERIOD | TWB.OPEN_OPT.IF_USB_NOWAIT);
+               TWB.OPEN_OPT.IF_USB | TWB.OPEN_OPT.IF_USB_BOOT_PERIOD | TWB.OPEN_OPT.IF_USB_NOWAIT);
 
       // Success is judged only by whether the handle came back non-zero.
       if (m_hDev == IntPtr.Zero) {
@@ -126,7 +126,7 @@ namespace PortSampleCS {
 
         //  ポート1の読み込み
         status = TWB.PortRead(m_hDev, TWB.RPORT.P1, out wByte);
-        if (status != TWB.STATUS.SUCCESS) {
+        if (status != TWB.STATUS.TW_OK) {
           throw new ApplicationException(GetErrMsg(status));
         }
         // Bit n of the byte drives checkbox Pn. For example, 0xA5 checks P10, P12, P15 and P17 and
@@ -176,7 +176,7 @@ namespace PortSampleCS {
 
         //  ポート2の読み込み
         status = TWB.PortRead(m_hDev, TWB.RPORT.P2, out wByte);
-        if (status != TWB.STATUS.SUCCESS) {
+        if (status != TWB.STATUS.TW_OK) {
           throw new ApplicationException(GetErrMsg(status));
         }
         if ((wByte & 0x01) != 0) {
@@ -223,7 +223,7 @@ namespace PortSampleCS {
 
         //  ポート5の読み込み
         status = TWB.PortRead(m_hDev, TWB.RPORT.P5, out wByte);
-        if (status != TWB.STATUS.SUCCESS) {
+        if (status != TWB.STATUS.TW_OK) {
           throw new ApplicationException(GetErrMsg(status));
         }
         // Only the low four bits have checkboxes, but the hex text still shows the whole byte.
@@ -255,11 +255,11 @@ namespace PortSampleCS {
           // switch takes effect on the next tick. 0x00 makes all eight bits inputs and 0xFF makes
           // them all outputs.
           status = TWB.PortSetDir(m_hDev, TWB.RWPORT.P4, 0x00);
-          if (status != TWB.STATUS.SUCCESS) {
+          if (status != TWB.STATUS.TW_OK) {
             throw new ApplicationException(GetErrMsg(status));
           }
           status = TWB.PortRead(m_hDev, TWB.RPORT.P4, out wByte);
-          if (status != TWB.STATUS.SUCCESS) {
+          if (status != TWB.STATUS.TW_OK) {
             throw new ApplicationException(GetErrMsg(status));
           }
           if ((wByte & 0x01) != 0) {
@@ -307,7 +307,7 @@ namespace PortSampleCS {
         //  ポート4書き込み（出力）
         else {
           status = TWB.PortSetDir(m_hDev, TWB.RWPORT.P4, 0xFF);
-          if (status != TWB.STATUS.SUCCESS) {
+          if (status != TWB.STATUS.TW_OK) {
             throw new ApplicationException(GetErrMsg(status));
           }
           // The output byte is rebuilt from the checkboxes on every tick. With P40 and P43 checked
@@ -340,7 +340,7 @@ namespace PortSampleCS {
             wByte = (byte)(wByte | 0x80);
           }
           status = TWB.PortWrite(m_hDev, TWB.WPORT.P4, wByte);
-          if (status != TWB.STATUS.SUCCESS) {
+          if (status != TWB.STATUS.TW_OK) {
             throw new ApplicationException(GetErrMsg(status));
           }
         }
@@ -351,12 +351,12 @@ namespace PortSampleCS {
         //  ポートAの読み込み,入力
         if (PAI.Checked == true) {
           status = TWB.PortSetDir(m_hDev, TWB.RWPORT.PA, 0x00);
-          if (status != TWB.STATUS.SUCCESS) {
+          if (status != TWB.STATUS.TW_OK) {
             throw new ApplicationException(GetErrMsg(status));
           }
 
           status = TWB.PortRead(m_hDev, TWB.RPORT.PA, out wByte);
-          if (status != TWB.STATUS.SUCCESS) {
+          if (status != TWB.STATUS.TW_OK) {
             throw new ApplicationException(GetErrMsg(status));
           }
           if ((wByte & 0x01) != 0) {
@@ -403,7 +403,7 @@ namespace PortSampleCS {
         //  ポートA書き込み（出力）
         else {
           status = TWB.PortSetDir(m_hDev, TWB.RWPORT.PA, 0xFF);
-          if (status != TWB.STATUS.SUCCESS) {
+          if (status != TWB.STATUS.TW_OK) {
             throw new ApplicationException(GetErrMsg(status));
           }
           wByte = 0x00;
@@ -432,7 +432,7 @@ namespace PortSampleCS {
             wByte = (byte)(wByte | 0x80);
           }
           status = TWB.PortWrite(m_hDev, TWB.WPORT.PA, wByte);
-          if (status != TWB.STATUS.SUCCESS) {
+          if (status != TWB.STATUS.TW_OK) {
             throw new ApplicationException(GetErrMsg(status));
           }
         }
@@ -465,7 +465,7 @@ namespace PortSampleCS {
           wByte = (byte)(wByte | 0x80);
         }
         status = TWB.PortWrite(m_hDev, TWB.WPORT.POUT, wByte);
-        if (status != TWB.STATUS.SUCCESS) {
+        if (status != TWB.STATUS.TW_OK) {
           throw new ApplicationException(GetErrMsg(status));
         }
         textPOUT.Text = wByte.ToString("X2");

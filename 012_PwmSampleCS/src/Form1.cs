@@ -1137,7 +1137,7 @@ namespace PwmSampleCS
 				return;
 			}
 			//ハンドルの取得
-			IO.TWB.Open(out m_hDev, null, device_number, IO.TWB.OPEN_OPT.EXCLUSIVE | IO.TWB.OPEN_OPT.BACKGROUND);
+			IO.TWB.Open(out m_hDev, null, device_number, IO.TWB.OPEN_OPT.OPEN_EXCLUSIVE | IO.TWB.OPEN_OPT.BACKGROUND);
 
 			// Open reports failure here only through a zero handle; its return value is not
 			// checked.
@@ -1148,7 +1148,7 @@ namespace PwmSampleCS
 
 			//初期化
 			tw_status = IO.TWB.Initialize(m_hDev, IO.TWB.INIT_OPT.ALL);
-			if (tw_status != IO.TWB.STATUS.OK) {
+			if (tw_status != IO.TWB.STATUS.TW_OK) {
 				// Closes the handle. m_blStart is false at this point, so no stop sequence runs.
 				Disconnect_Click(null, null);
 				ErrMsgBox(GetErrMsg(tw_status));
@@ -1176,7 +1176,7 @@ namespace PwmSampleCS
 			//初期化
 			IO.TWB.STATUS tw_status;
 			tw_status = IO.TWB.Initialize(m_hDev, IO.TWB.INIT_OPT.ALL);
-			if(tw_status != IO.TWB.STATUS.OK) {
+			if(tw_status != IO.TWB.STATUS.TW_OK) {
 				Disconnect_Click(null, null);
 				ErrMsgBox(GetErrMsg(tw_status));
 				return;
@@ -1198,7 +1198,7 @@ namespace PwmSampleCS
 				// Same port write and direction as in btnStop_Click, followed by disabling all
 				// three counters. Here the counters are disabled only if the port write succeeds,
 				// and other statuses are ignored because the handle is closed anyway.
-				if(IO.TWB.PortWrite(m_hDev, IO.TWB.WPORT.PA, 0, 0x54) == IO.TWB.STATUS.OK) {
+				if(IO.TWB.PortWrite(m_hDev, IO.TWB.WPORT.PA, 0, 0x54) == IO.TWB.STATUS.TW_OK) {
 					IO.TWB.PortSetDir(m_hDev, IO.TWB.RWPORT.PA, 0x54);
 					//カウンタの停止
 					for(int i = 0; i <= 2; ++ i)
@@ -1313,7 +1313,7 @@ namespace PwmSampleCS
 			// Frequency, duty and phase are passed by ref, and whatever comes back replaces the
 			// stored values below, so the form always shows what was last written to the device.
 			tw_status = IO.TWB.TimerSetPwm(m_hDev, Ch, ref Freq, ref Duty, ref Phase);
-			if(tw_status != IO.TWB.STATUS.OK) {
+			if(tw_status != IO.TWB.STATUS.TW_OK) {
 				// The handle is closed before the modal box appears, so timer ticks that fire
 				// while the box is open return early at the zero-handle check.
 				Disconnect_Click(null, null);
@@ -1350,7 +1350,7 @@ namespace PwmSampleCS
 					// and all of them are started by the single TimerStart call below.
 					bitMask |= (byte)(1 << i);
 					tw_status = IO.TWB.TimerSetMode(m_hDev, i, IO.TWB.TIMER_MODE.PWM);
-					if(tw_status != IO.TWB.STATUS.OK) {
+					if(tw_status != IO.TWB.STATUS.TW_OK) {
 						Disconnect_Click(null, null);
 						ErrMsgBox(GetErrMsg(tw_status));
 						return;
@@ -1379,12 +1379,12 @@ namespace PwmSampleCS
 		{
 			IO.TWB.STATUS tw_status;
 			//ポート出力終了
-			if((tw_status = IO.TWB.PortWrite(m_hDev, IO.TWB.WPORT.PA, 0, 0x54)) != IO.TWB.STATUS.OK) {
+			if((tw_status = IO.TWB.PortWrite(m_hDev, IO.TWB.WPORT.PA, 0, 0x54)) != IO.TWB.STATUS.TW_OK) {
 				Disconnect_Click(null, null);
 				ErrMsgBox(GetErrMsg(tw_status));
 				return;
 			}
-			if((tw_status = IO.TWB.PortSetDir(m_hDev, IO.TWB.RWPORT.PA, 0x54)) != IO.TWB.STATUS.OK) {
+			if((tw_status = IO.TWB.PortSetDir(m_hDev, IO.TWB.RWPORT.PA, 0x54)) != IO.TWB.STATUS.TW_OK) {
 				Disconnect_Click(null, null);
 				ErrMsgBox(GetErrMsg(tw_status));
 				return;
@@ -1411,7 +1411,7 @@ namespace PwmSampleCS
 				if(m_chkNum[i].Checked) {
 					UInt32 Temp;
 					tw_status = IO.TWB.TimerReadNumOfPulse(m_hDev, i, out Temp);
-					if(tw_status != IO.TWB.STATUS.OK) {
+					if(tw_status != IO.TWB.STATUS.TW_OK) {
 						Disconnect_Click(null, null);
 						ErrMsgBox(GetErrMsg(tw_status));
 						return;
@@ -1425,7 +1425,7 @@ namespace PwmSampleCS
 
 			IO.TWB.TIMER_BITS TimerBits;
 			tw_status = IO.TWB.TimerReadStatus(m_hDev, out TimerBits);
-			if(tw_status != IO.TWB.STATUS.OK) {
+			if(tw_status != IO.TWB.STATUS.TW_OK) {
 				Disconnect_Click(null, null);
 				ErrMsgBox(GetErrMsg(tw_status));
 				return;

@@ -1,5 +1,5 @@
 using System;
-using Galvivik.IO.TWB;
+using static Galvivik.IO.TWB;
 
 namespace SerialSampleCS
 {

@@ -137,6 +137,11 @@ namespace Galvivik.IO{
 			MODE_FLASH           = 0x00800000,    // boot as flash mode
 			MODE_BUS16           = 0x00400000,    // bus state type as 16 bit(for BLC6/BL8 only)
 			MODE_LEGACY          = 0x00200000,    // mode for GR
+			OPEN_EXCLUSIVE       = 0x00100000,    // open the device for this process only
+			BACKGROUND           = 0x00080000,    // open without waiting in the foreground
+			WORK_AS_FIRST        = 0x00040000,    // take the first device found
+			IF_USB_BOOT_PERIOD   = 0x00020000,    // wait for a USB device while it boots
+			IF_USB_NOWAIT        = 0x00010000,    // do not wait for a USB device
 			/// <summary>
 			/// Per its comment, this closes all open devices, so any handle held before the call
 			/// must not be used afterwards.
