@@ -398,9 +398,9 @@ Module TWB
     ''' entry points through Alias. The default Opt is IF_ANY Or LIST_UPDATE, which is
     ''' &amp;HFF000001.
     ''' </summary>
-    Declare Function TWB_Open Lib "TWB.dll" Alias "TWB_OpenA" (ByRef phDev As IntPtr, Optional ByRef pUuid As String = Nothing, Optional ByVal Number As Integer = 0, Optional ByVal Opt As TWB_OPEN_OPT = TWB_OPEN_OPT.IF_ANY Or TWB_OPEN_OPT.LIST_UPDATE) As Integer
+    Declare Function TWB_Open Lib "TWB.dll" Alias "TWB_OpenA" (ByRef phDev As IntPtr, <MarshalAs(UnmanagedType.LPStr)> Optional ByVal pUuid As String = Nothing, Optional ByVal Number As Integer = 0, Optional ByVal Opt As TWB_OPEN_OPT = TWB_OPEN_OPT.IF_ANY Or TWB_OPEN_OPT.LIST_UPDATE) As Integer
 
-    Declare Function TWB_OpenByAddress Lib "TWB.dll" Alias "TWB_OpenByAddressA" (ByRef phDev As IntPtr, Optional ByRef Address As String = Nothing, Optional ByVal Opt As TWB_OPEN_OPT = TWB_OPEN_OPT.IF_ANY Or TWB_OPEN_OPT.LIST_UPDATE) As Integer
+    Declare Function TWB_OpenByAddress Lib "TWB.dll" Alias "TWB_OpenByAddressA" (ByRef phDev As IntPtr, <MarshalAs(UnmanagedType.LPStr)> Optional ByVal Address As String = Nothing, Optional ByVal Opt As TWB_OPEN_OPT = TWB_OPEN_OPT.IF_ANY Or TWB_OPEN_OPT.LIST_UPDATE) As Integer
 
     Declare Function TWB_Close Lib "TWB.dll" (ByVal hDev As IntPtr) As Integer
 
@@ -543,6 +543,8 @@ Module TWB
     Declare Function TWB_ATFDownload Lib "TWB.dll" Alias "TWB_ATFDownloadA" (ByVal hDev As IntPtr, ByRef FilaName As String, Optional ByRef Reserve As String = Nothing) As Integer
 
     Declare Function TWB_PortBWrite Lib "TWB.dll" (ByVal hDev As IntPtr, ByVal Port As Integer, <MarshalAs(UnmanagedType.AsAny)> ByVal pData As Object, ByVal nData As Integer, Optional ByVal Inc As Integer = 1, Optional ByVal Dma As Integer = 0) As Integer
+
+    Declare Function TWB_PortBWrite Lib "TWB.dll" (ByVal hDev As IntPtr, ByVal Port As Integer, ByVal pData As Byte(), ByVal nData As Integer, Optional ByVal Inc As Integer = 1, Optional ByVal Dma As Integer = 0) As Integer
 
     Declare Function TWB_PortBRead Lib "TWB.dll" (ByVal hDev As IntPtr, ByVal Port As Integer, <Runtime.InteropServices.InAttribute(), Runtime.InteropServices.Out()> <MarshalAs(UnmanagedType.AsAny)> ByVal pData As Object, ByVal nData As Integer, Optional ByVal Inc As Integer = 1, Optional ByVal Dma As Integer = 0) As Integer
 

@@ -181,7 +181,7 @@ namespace AnalogSampleCS
 				// Resistance as coded: 2.5 V gives 2.5 × 10000 / (5.0 − 2.5) = 10000.
 				resist = volt * 10000.0 / (5.0 - volt);
 				temp = SMTC.ThermFromResist(resist);
-				if ((ulong)temp == 0xFFFFFFFFUL)
+				if (temp == -1)
 					textAD3.Text = "Err";
 				else
 					textAD3.Text = temp.ToString("0.00");

@@ -1,0 +1,365 @@
+/*
+ * Stand-in for TWB.dll, the driver of the I/O board: a simulated board behind the entry points
+ * that the sample programs call. It is not the board's driver; it is written from its callers.
+ *
+ * - Handles are small positive numbers. Open(number) opens board <number>; OpenByAddress(text)
+ *   opens the board of a well-formed dotted IPv4 text and makes no network traffic. A board keeps
+ *   its state across Close and a later Open in the same process. Open options are accepted
+ *   whatever bits they hold.
+ * - Inputs come from the text file named by TWB_INPUT, read again at every call that reads, one
+ *   "NAME VALUE" per line (a missing name reads as 0): AD0..AD3 in volts; P1, P2, P4, P5, PA pin
+ *   levels as a byte (decimal or 0x..).
+ * - When TWB_TRACE names a file, every call appends one line to it: its name, its arguments, any
+ *   data bytes in hex and the status it returns.
+ */
+#include <math.h>
+#include <stdarg.h>
+#include <stdint.h>
+#include <stdio.h>
+#include <stdlib.h>
+#include <string.h>
+
+#define TW_OK                  0x00000000u
+#define TW_INVALID_HANDLE      0x00000001u
+#define TW_DEVICE_NOT_FOUND    0x00000002u
+#define TW_INVALID_PARAMETER   0x00000006u
+
+#define MAX_BOARDS  32
+#define MAX_HANDLES 64
+
+/* Port addresses of the wrappers (TWB.cs and TWB.vb give the same numbers). */
+#define PORT_P1          0x00FFFFD0u
+#define PORT_P2          0x00FFFFD1u
+#define PORT_P4          0x00FFFFD3u
+#define PORT_P5          0x00FFFFD4u
+#define PORT_PA          0x00FFFFD9u
+#define PORT_DA0         0x00FFFF9Cu
+#define PORT_DA1         0x00FFFF9Du
+#define PORT_USER_STATUS 0x00FFE7F6u
+#define PORT_POUT        0xFFFFFFFFu
+
+#define INIT_PORT_DIR  0x00000001u
+#define INIT_PORT_DATA 0x00000002u
+
+enum { REG_P4, REG_PA, REG_DA0, REG_DA1, REG_USER_STATUS, REG_POUT, REG_COUNT };
+
+struct board {
+	int used;
+	int number;               /* board number, or -1 for a board opened by address */
+	char address[16];
+	unsigned char latch[REG_COUNT];
+	unsigned char dir_p4, dir_pa;
+	unsigned char bus[0x10000];  /* bytes written on the bus, by the low 16 address bits */
+};
+
+struct inputs {
+	double ad[4];
+	int p1, p2, p4, p5, pa;
+};
+
+static struct board *boards[MAX_BOARDS];
+static struct board *handles[MAX_HANDLES + 1];
+
+/* ---- trace ---------------------------------------------------------------------------------- */
+
+static char trace_line[8192];
+static size_t trace_len;
+
+static void trace_begin(const char *name)
+{
+	trace_len = (size_t)snprintf(trace_line, sizeof trace_line, "%s", name);
+}
+
+static void trace(const char *fmt, ...)
+{
+	va_list ap;
+	if (trace_len >= sizeof trace_line - 1)
+		return;
+	trace_line[trace_len++] = ' ';
+	va_start(ap, fmt);
+	trace_len += (size_t)vsnprintf(trace_line + trace_len, sizeof trace_line - trace_len, fmt, ap);
+	va_end(ap);
+	if (trace_len > sizeof trace_line - 1)
+		trace_len = sizeof trace_line - 1;
+}
+
+static void trace_bytes(const char *label, const unsigned char *data, int n)
+{
+	int i;
+	trace("%s=", label);
+	for (i = 0; data != NULL && i < n && trace_len < sizeof trace_line - 4; i++)
+		trace_len += (size_t)snprintf(trace_line + trace_len, sizeof trace_line - trace_len,
+		                              i ? " %02X" : "%02X", data[i]);
+}
+
+static uint32_t trace_end(uint32_t status)
+{
+	const char *path = getenv("TWB_TRACE");
+	FILE *f;
+	trace("-> %u", status);
+	if (path == NULL || *path == '\0' || (f = fopen(path, "a")) == NULL)
+		return status;
+	fprintf(f, "%s\n", trace_line);
+	fclose(f);
+	return status;
+}
+
+/* ---- inputs --------------------------------------------------------------------------------- */
+
+static void read_inputs(struct inputs *in)
+{
+	const char *path = getenv("TWB_INPUT");
+	char line[256], name[64];
+	double value;
+	FILE *f;
+
+	memset(in, 0, sizeof *in);
+	if (path == NULL || (f = fopen(path, "r")) == NULL)
+		return;
+	while (fgets(line, sizeof line, f) != NULL) {
+		char text[64], *end;
+		if (sscanf(line, "%63s %63s", name, text) != 2)
+			continue;
+		value = (text[0] == '0' && (text[1] == 'x' || text[1] == 'X'))
+		        ? (double)strtoul(text, &end, 16) : strtod(text, &end);
+		if (strcmp(name, "AD0") == 0) in->ad[0] = value;
+		else if (strcmp(name, "AD1") == 0) in->ad[1] = value;
+		else if (strcmp(name, "AD2") == 0) in->ad[2] = value;
+		else if (strcmp(name, "AD3") == 0) in->ad[3] = value;
+		else if (strcmp(name, "P1") == 0) in->p1 = (int)value & 0xFF;
+		else if (strcmp(name, "P2") == 0) in->p2 = (int)value & 0xFF;
+		else if (strcmp(name, "P4") == 0) in->p4 = (int)value & 0xFF;
+		else if (strcmp(name, "P5") == 0) in->p5 = (int)value & 0xFF;
+		else if (strcmp(name, "PA") == 0) in->pa = (int)value & 0xFF;
+	}
+	fclose(f);
+}
+
+/* ---- boards and handles --------------------------------------------------------------------- */
+
+static struct board *find_board(int number, const char *address)
+{
+	int i, free_slot = -1;
+	for (i = 0; i < MAX_BOARDS; i++) {
+		struct board *b = boards[i];
+		if (b == NULL) {
+			if (free_slot < 0)
+				free_slot = i;
+		} else if (b->number == number && strcmp(b->address, address) == 0) {
+			return b;
+		}
+	}
+	if (free_slot < 0 || (boards[free_slot] = calloc(1, sizeof(struct board))) == NULL)
+		return NULL;
+	boards[free_slot]->number = number;
+	strcpy(boards[free_slot]->address, address);
+	return boards[free_slot];
+}
+
+static intptr_t new_handle(struct board *b)
+{
+	intptr_t h;
+	for (h = 1; h <= MAX_HANDLES; h++) {
+		if (handles[h] == NULL) {
+			handles[h] = b;
+			return h;
+		}
+	}
+	return 0;
+}
+
+/* The VB wrapper passes some handles as a 32-bit Integer, so only the low 32 bits count. */
+static struct board *board_of(intptr_t h)
+{
+	int n = (int)h;
+	return (n >= 1 && n <= MAX_HANDLES) ? handles[n] : NULL;
+}
+
+static int valid_ipv4(const char *s)
+{
+	int part, digits, value;
+	for (part = 0; part < 4; part++) {
+		if (part > 0 && *s++ != '.')
+			return 0;
+		for (digits = 0, value = 0; *s >= '0' && *s <= '9'; s++, digits++)
+			value = value * 10 + (*s - '0');
+		if (digits < 1 || digits > 3 || value > 255)
+			return 0;
+	}
+	return *s == '\0';
+}
+
+uint32_t TWB_OpenA(intptr_t *phDev, const char *uuid, int number, uint32_t opt)
+{
+	struct board *b = NULL;
+	trace_begin("TWB_OpenA");
+	trace("number=%d opt=0x%08X", number, opt);
+	(void)uuid;
+	*phDev = 0;
+	if (number >= 0 && number <= 0xFFFF)
+		b = find_board(number, "");
+	if (b == NULL || (*phDev = new_handle(b)) == 0)
+		return trace_end(TW_DEVICE_NOT_FOUND);
+	trace("h=%d", (int)*phDev);
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_OpenByAddressA(intptr_t *phDev, const char *address, uint32_t opt)
+{
+	struct board *b = NULL;
+	trace_begin("TWB_OpenByAddressA");
+	trace("address=%s opt=0x%08X", address ? address : "(null)", opt);
+	*phDev = 0;
+	if (address != NULL && valid_ipv4(address))
+		b = find_board(-1, address);
+	if (b == NULL || (*phDev = new_handle(b)) == 0)
+		return trace_end(TW_DEVICE_NOT_FOUND);
+	trace("h=%d", (int)*phDev);
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_Close(intptr_t h)
+{
+	trace_begin("TWB_Close");
+	trace("h=%d", (int)h);
+	if (board_of(h) == NULL)
+		return trace_end(TW_INVALID_HANDLE);
+	handles[(int)h] = NULL;
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_Initialize(intptr_t h, uint32_t opt)
+{
+	struct board *b = board_of(h);
+	trace_begin("TWB_Initialize");
+	trace("h=%d opt=0x%08X", (int)h, opt);
+	if (b == NULL)
+		return trace_end(TW_INVALID_HANDLE);
+	if (opt & INIT_PORT_DIR)
+		b->dir_p4 = b->dir_pa = 0;
+	if (opt & INIT_PORT_DATA)
+		b->latch[REG_P4] = b->latch[REG_PA] = b->latch[REG_POUT] = 0;
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_BusEnableAddress(intptr_t h, int nbits)
+{
+	trace_begin("TWB_BusEnableAddress");
+	trace("h=%d bits=%d", (int)h, nbits);
+	if (board_of(h) == NULL)
+		return trace_end(TW_INVALID_HANDLE);
+	return trace_end(nbits >= 0 && nbits <= 24 ? TW_OK : TW_INVALID_PARAMETER);
+}
+
+/* ---- ports ---------------------------------------------------------------------------------- */
+
+static int reg_of(uint32_t port)
+{
+	switch (port) {
+	case PORT_P4: return REG_P4;
+	case PORT_PA: return REG_PA;
+	case PORT_DA0: return REG_DA0;
+	case PORT_DA1: return REG_DA1;
+	case PORT_USER_STATUS: return REG_USER_STATUS;
+	case PORT_POUT: return REG_POUT;
+	default: return -1;
+	}
+}
+
+uint32_t TWB_PortWrite(intptr_t h, uint32_t port, int data, int mask)
+{
+	struct board *b = board_of(h);
+	int r = reg_of(port);
+	trace_begin("TWB_PortWrite");
+	trace("h=%d port=0x%08X data=0x%02X mask=0x%02X", (int)h, port, data & 0xFF, mask & 0xFF);
+	if (b == NULL)
+		return trace_end(TW_INVALID_HANDLE);
+	if (r < 0)
+		return trace_end(TW_INVALID_PARAMETER);
+	b->latch[r] = (unsigned char)((b->latch[r] & ~mask) | (data & mask));
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_PortRead(intptr_t h, uint32_t port, unsigned char *data)
+{
+	struct board *b = board_of(h);
+	struct inputs in;
+	trace_begin("TWB_PortRead");
+	trace("h=%d port=0x%08X", (int)h, port);
+	if (b == NULL)
+		return trace_end(TW_INVALID_HANDLE);
+	read_inputs(&in);
+	switch (port) {
+	case PORT_P1: *data = (unsigned char)in.p1; break;
+	case PORT_P2: *data = (unsigned char)in.p2; break;
+	case PORT_P5: *data = (unsigned char)in.p5; break;
+	case PORT_P4: *data = (unsigned char)((b->latch[REG_P4] & b->dir_p4) | (in.p4 & ~b->dir_p4)); break;
+	case PORT_PA: *data = (unsigned char)((b->latch[REG_PA] & b->dir_pa) | (in.pa & ~b->dir_pa)); break;
+	default:
+		if (reg_of(port) < 0)
+			return trace_end(TW_INVALID_PARAMETER);
+		*data = b->latch[reg_of(port)];
+	}
+	trace("data=0x%02X", *data);
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_PortSetDir(intptr_t h, uint32_t port, int dir)
+{
+	struct board *b = board_of(h);
+	trace_begin("TWB_PortSetDir");
+	trace("h=%d port=0x%08X dir=0x%02X", (int)h, port, dir & 0xFF);
+	if (b == NULL)
+		return trace_end(TW_INVALID_HANDLE);
+	if (port == PORT_P4)
+		b->dir_p4 = (unsigned char)dir;
+	else if (port == PORT_PA)
+		b->dir_pa = (unsigned char)dir;
+	else
+		return trace_end(TW_INVALID_PARAMETER);
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_PortBWrite(intptr_t h, uint32_t port, const unsigned char *data, int n, int inc, int dma)
+{
+	struct board *b = board_of(h);
+	int i;
+	trace_begin("TWB_PortBWrite");
+	trace("h=%d port=0x%08X n=%d inc=%d dma=%d", (int)h, port, n, inc, dma);
+	trace_bytes("data", data, n);
+	if (b == NULL)
+		return trace_end(TW_INVALID_HANDLE);
+	if (data == NULL || n < 0)
+		return trace_end(TW_INVALID_PARAMETER);
+	for (i = 0; i < n; i++)
+		b->bus[(port + (inc ? (uint32_t)i : 0)) & 0xFFFF] = data[i];
+	return trace_end(TW_OK);
+}
+
+/* ---- analog --------------------------------------------------------------------------------- */
+
+uint32_t TWB_ADRead(intptr_t h, int ch, int *data)
+{
+	struct inputs in;
+	double raw;
+	trace_begin("TWB_ADRead");
+	trace("h=%d ch=%d", (int)h, ch);
+	if (board_of(h) == NULL)
+		return trace_end(TW_INVALID_HANDLE);
+	if (ch < 0 || ch > 3)
+		return trace_end(TW_INVALID_PARAMETER);
+	read_inputs(&in);
+	raw = floor(in.ad[ch] / 5.0 * 65536.0);
+	*data = raw < 0 ? 0 : raw > 65535 ? 65535 : (int)raw;
+	trace("data=%d", *data);
+	return trace_end(TW_OK);
+}
+
+double TWB_An16ToVolt(int data, uint32_t opt)
+{
+	(void)opt;
+	trace_begin("TWB_An16ToVolt");
+	trace("data=%d", data);
+	trace_end(TW_OK);
+	return data * 5.0 / 65536.0;
+}
