@@ -8,7 +8,12 @@
  *   whatever bits they hold.
  * - Inputs come from the text file named by TWB_INPUT, read again at every call that reads, one
  *   "NAME VALUE" per line (a missing name reads as 0): AD0..AD3 in volts; P1, P2, P4, P5, PA pin
- *   levels as a byte (decimal or 0x..).
+ *   levels as a byte (decimal or 0x..); PC0..PC3, TCLKA and TCLKB in pulses per second (negative:
+ *   counting down).
+ * - Counters move with time: a started pulse counter grows by its input's rate; timer 1 counts
+ *   TCLKA and timer 2 TCLKB in count modes (with sign in 2-phase mode only), as a 16-bit count.
+ *   A started PWM channel armed with n pulses has n - floor(elapsed * frequency) left and stops
+ *   by itself at 0; one without a count runs until its mode is set again.
  * - When TWB_TRACE names a file, every call appends one line to it: its name, its arguments, any
  *   data bytes in hex and the status it returns.
  */
@@ -18,6 +23,7 @@
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
+#include <time.h>
 
 #define TW_OK                  0x00000000u
 #define TW_INVALID_HANDLE      0x00000001u
@@ -40,6 +46,16 @@
 
 #define INIT_PORT_DIR  0x00000001u
 #define INIT_PORT_DATA 0x00000002u
+#define INIT_TIMER     0x00000010u
+#define INIT_PC        0x00000080u
+
+#define TIMER_DISABLE      0
+#define TIMER_PWM          1
+#define TIMER_COUNT_2PHASE 5
+#define PC_COUNT_SINGLE    3
+
+/* PC_BITS of the wrappers, in PC0..PC3 order. */
+static const int pc_bits[4] = { 0x10, 0x20, 0x02, 0x04 };
 
 enum { REG_P4, REG_PA, REG_DA0, REG_DA1, REG_USER_STATUS, REG_POUT, REG_COUNT };
 
@@ -50,11 +66,22 @@ struct board {
 	unsigned char latch[REG_COUNT];
 	unsigned char dir_p4, dir_pa;
 	unsigned char bus[0x10000];  /* bytes written on the bus, by the low 16 address bits */
+	double last;                 /* time the counters were last moved on */
+	struct {
+		int mode, started, armed;
+		double count, frequency, duty, phase, emitted;
+		uint32_t pulses;
+	} timer[3];
+	struct {
+		int mode, started;
+		double count;
+	} pc[4];
 };
 
 struct inputs {
 	double ad[4];
 	int p1, p2, p4, p5, pa;
+	double pc[4], tclka, tclkb;
 };
 
 static struct board *boards[MAX_BOARDS];
@@ -131,8 +158,62 @@ static void read_inputs(struct inputs *in)
 		else if (strcmp(name, "P4") == 0) in->p4 = (int)value & 0xFF;
 		else if (strcmp(name, "P5") == 0) in->p5 = (int)value & 0xFF;
 		else if (strcmp(name, "PA") == 0) in->pa = (int)value & 0xFF;
+		else if (strcmp(name, "PC0") == 0) in->pc[0] = value;
+		else if (strcmp(name, "PC1") == 0) in->pc[1] = value;
+		else if (strcmp(name, "PC2") == 0) in->pc[2] = value;
+		else if (strcmp(name, "PC3") == 0) in->pc[3] = value;
+		else if (strcmp(name, "TCLKA") == 0) in->tclka = value;
+		else if (strcmp(name, "TCLKB") == 0) in->tclkb = value;
 	}
 	fclose(f);
+}
+
+/* ---- time ----------------------------------------------------------------------------------- */
+
+static double now(void)
+{
+	struct timespec ts;
+	clock_gettime(CLOCK_MONOTONIC, &ts);
+	return ts.tv_sec + ts.tv_nsec / 1e9;
+}
+
+static void reset_timers(struct board *b)
+{
+	memset(b->timer, 0, sizeof b->timer);
+}
+
+static void reset_counters(struct board *b)
+{
+	int i;
+	memset(b->pc, 0, sizeof b->pc);
+	for (i = 0; i < 4; i++)
+		b->pc[i].mode = PC_COUNT_SINGLE;
+}
+
+/* Moves the counters and the PWM pulses on by the time since the last call, at today's rates. */
+static void advance(struct board *b)
+{
+	struct inputs in;
+	double t = now(), dt = t - b->last;
+	int i;
+
+	b->last = t;
+	read_inputs(&in);
+	for (i = 0; i < 4; i++)
+		if (b->pc[i].started)
+			b->pc[i].count += in.pc[i] * dt;
+	for (i = 0; i < 3; i++) {
+		if (!b->timer[i].started)
+			continue;
+		if (b->timer[i].mode == TIMER_PWM) {
+			b->timer[i].emitted += b->timer[i].frequency * dt;
+			if (b->timer[i].armed && b->timer[i].emitted >= b->timer[i].pulses)
+				b->timer[i].started = 0;
+		} else if (i > 0) {
+			double rate = i == 1 ? in.tclka : in.tclkb;
+			b->timer[i].count += (b->timer[i].mode == TIMER_COUNT_2PHASE ? rate : fabs(rate)) * dt;
+		}
+	}
 }
 
 /* ---- boards and handles --------------------------------------------------------------------- */
@@ -152,6 +233,8 @@ static struct board *find_board(int number, const char *address)
 	if (free_slot < 0 || (boards[free_slot] = calloc(1, sizeof(struct board))) == NULL)
 		return NULL;
 	boards[free_slot]->number = number;
+	boards[free_slot]->last = now();
+	reset_counters(boards[free_slot]);
 	strcpy(boards[free_slot]->address, address);
 	return boards[free_slot];
 }
@@ -239,6 +322,11 @@ uint32_t TWB_Initialize(intptr_t h, uint32_t opt)
 		b->dir_p4 = b->dir_pa = 0;
 	if (opt & INIT_PORT_DATA)
 		b->latch[REG_P4] = b->latch[REG_PA] = b->latch[REG_POUT] = 0;
+	advance(b);
+	if (opt & INIT_TIMER)
+		reset_timers(b);
+	if (opt & INIT_PC)
+		reset_counters(b);
 	return trace_end(TW_OK);
 }
 
@@ -362,4 +450,221 @@ double TWB_An16ToVolt(int data, uint32_t opt)
 	trace("data=%d", data);
 	trace_end(TW_OK);
 	return data * 5.0 / 65536.0;
+}
+
+/* ---- timers --------------------------------------------------------------------------------- */
+
+/* Checks the handle and the channel (0..2), and moves the board's counters on to now. */
+static struct board *timer_board(intptr_t h, int ch, uint32_t *status)
+{
+	struct board *b = board_of(h);
+	*status = b == NULL ? TW_INVALID_HANDLE : ch < 0 || ch > 2 ? TW_INVALID_PARAMETER : TW_OK;
+	if (*status != TW_OK)
+		return NULL;
+	advance(b);
+	return b;
+}
+
+uint32_t TWB_TimerSetMode(intptr_t h, int ch, int mode)
+{
+	uint32_t status;
+	struct board *b;
+	trace_begin("TWB_TimerSetMode");
+	trace("h=%d ch=%d mode=%d", (int)h, ch, mode);
+	if ((b = timer_board(h, ch, &status)) == NULL)
+		return trace_end(status);
+	if (mode < TIMER_DISABLE || mode > TIMER_COUNT_2PHASE)
+		return trace_end(TW_INVALID_PARAMETER);
+	b->timer[ch].mode = mode;
+	b->timer[ch].started = 0;
+	if (mode == TIMER_DISABLE)
+		b->timer[ch].armed = 0;
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_TimerSetPwm(intptr_t h, int ch, double *frequency, double *duty, double *phase)
+{
+	uint32_t status;
+	struct board *b;
+	trace_begin("TWB_TimerSetPwm");
+	trace("h=%d ch=%d f=%g duty=%g phase=%g", (int)h, ch, *frequency, *duty, *phase);
+	if ((b = timer_board(h, ch, &status)) == NULL)
+		return trace_end(status);
+	if (!(*frequency > 0) || !(*duty >= 0 && *duty <= 1) || !(*phase >= 0 && *phase < 1))
+		return trace_end(TW_INVALID_PARAMETER);
+	b->timer[ch].frequency = *frequency;
+	b->timer[ch].duty = *duty;
+	b->timer[ch].phase = *phase;
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_TimerSetNumOfPulse(intptr_t h, int ch, uint32_t pulses)
+{
+	uint32_t status;
+	struct board *b;
+	trace_begin("TWB_TimerSetNumOfPulse");
+	trace("h=%d ch=%d n=%u", (int)h, ch, pulses);
+	if ((b = timer_board(h, ch, &status)) == NULL)
+		return trace_end(status);
+	b->timer[ch].armed = 1;
+	b->timer[ch].pulses = pulses;
+	b->timer[ch].emitted = 0;
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_TimerReadNumOfPulse(intptr_t h, int ch, uint32_t *pulses)
+{
+	uint32_t status;
+	struct board *b;
+	double left;
+	trace_begin("TWB_TimerReadNumOfPulse");
+	trace("h=%d ch=%d", (int)h, ch);
+	if ((b = timer_board(h, ch, &status)) == NULL)
+		return trace_end(status);
+	left = b->timer[ch].armed ? b->timer[ch].pulses - floor(b->timer[ch].emitted) : 0;
+	*pulses = left > 0 ? (uint32_t)left : 0;
+	trace("n=%u", *pulses);
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_TimerStart(intptr_t h, int bits)
+{
+	uint32_t status;
+	struct board *b;
+	int i;
+	trace_begin("TWB_TimerStart");
+	trace("h=%d bits=0x%X", (int)h, bits);
+	if ((b = timer_board(h, 0, &status)) == NULL)
+		return trace_end(status);
+	for (i = 0; i < 3; i++)
+		if ((bits & (1 << i)) && b->timer[i].mode != TIMER_DISABLE) {
+			b->timer[i].started = 1;
+			b->timer[i].emitted = 0;
+		}
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_TimerReadStatus(intptr_t h, int *bits)
+{
+	uint32_t status;
+	struct board *b;
+	int i;
+	trace_begin("TWB_TimerReadStatus");
+	trace("h=%d", (int)h);
+	if ((b = timer_board(h, 0, &status)) == NULL)
+		return trace_end(status);
+	for (*bits = 0, i = 0; i < 3; i++)
+		if (b->timer[i].started)
+			*bits |= 1 << i;
+	trace("bits=0x%X", *bits);
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_TimerSetLevel(intptr_t h, int bits)
+{
+	trace_begin("TWB_TimerSetLevel");
+	trace("h=%d bits=0x%X", (int)h, bits);
+	return trace_end(board_of(h) == NULL ? TW_INVALID_HANDLE : TW_OK);
+}
+
+uint32_t TWB_TimerReadCnt(intptr_t h, int ch, uint16_t *count)
+{
+	uint32_t status;
+	struct board *b;
+	trace_begin("TWB_TimerReadCnt");
+	trace("h=%d ch=%d", (int)h, ch);
+	if ((b = timer_board(h, ch, &status)) == NULL)
+		return trace_end(status);
+	*count = (uint16_t)((long long)trunc(b->timer[ch].count) & 0xFFFF);
+	trace("count=%u", *count);
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_TimerSetCnt(intptr_t h, int ch, int count)
+{
+	uint32_t status;
+	struct board *b;
+	trace_begin("TWB_TimerSetCnt");
+	trace("h=%d ch=%d count=%d", (int)h, ch, count & 0xFFFF);
+	if ((b = timer_board(h, ch, &status)) == NULL)
+		return trace_end(status);
+	b->timer[ch].count = count & 0xFFFF;
+	return trace_end(TW_OK);
+}
+
+/* ---- pulse counters ------------------------------------------------------------------------- */
+
+/* Checks the handle and the channel bits, and moves the board's counters on to now. */
+static struct board *pc_board(intptr_t h, int bits, uint32_t *status)
+{
+	struct board *b = board_of(h);
+	*status = b == NULL ? TW_INVALID_HANDLE : (bits & 0x36) == 0 || (bits & ~0x36) ? TW_INVALID_PARAMETER : TW_OK;
+	if (*status != TW_OK)
+		return NULL;
+	advance(b);
+	return b;
+}
+
+uint32_t TWB_PCSetMode(intptr_t h, int bits, int mode)
+{
+	uint32_t status;
+	struct board *b;
+	int i;
+	trace_begin("TWB_PCSetMode");
+	trace("h=%d bits=0x%02X mode=%d", (int)h, bits, mode);
+	if ((b = pc_board(h, bits, &status)) == NULL)
+		return trace_end(status);
+	if (mode < 1 || mode > 5)
+		return trace_end(TW_INVALID_PARAMETER);
+	for (i = 0; i < 4; i++)
+		if (bits & pc_bits[i])
+			b->pc[i].mode = mode;
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_PCStart(intptr_t h, int bits)
+{
+	uint32_t status;
+	struct board *b;
+	int i;
+	trace_begin("TWB_PCStart");
+	trace("h=%d bits=0x%02X", (int)h, bits);
+	if ((b = pc_board(h, bits, &status)) == NULL)
+		return trace_end(status);
+	for (i = 0; i < 4; i++)
+		if (bits & pc_bits[i])
+			b->pc[i].started = 1;
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_PCReadCnt(intptr_t h, int bits, int32_t *counts)
+{
+	uint32_t status;
+	struct board *b;
+	int i, n = 0;
+	trace_begin("TWB_PCReadCnt");
+	trace("h=%d bits=0x%02X", (int)h, bits);
+	if ((b = pc_board(h, bits, &status)) == NULL)
+		return trace_end(status);
+	for (i = 0; i < 4; i++)
+		if (bits & pc_bits[i]) {
+			counts[n] = (int32_t)trunc(b->pc[i].count);
+			trace("pc%d=%d", i, counts[n++]);
+		}
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_PCSetCnt(intptr_t h, int bits, int32_t count)
+{
+	uint32_t status;
+	struct board *b;
+	int i;
+	trace_begin("TWB_PCSetCnt");
+	trace("h=%d bits=0x%02X count=%d", (int)h, bits, count);
+	if ((b = pc_board(h, bits, &status)) == NULL)
+		return trace_end(status);
+	for (i = 0; i < 4; i++)
+		if (bits & pc_bits[i])
+			b->pc[i].count = count;
+	return trace_end(TW_OK);
 }

@@ -453,7 +453,7 @@ Public Class Form1
     End Sub
 
     Private Sub text1_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
-            textFreq1.Leave, textDuty1.Leave, textPhase1.Leave
+            textFreq1.Leave, textDuty1.Leave, textPhase1.Leave, textNum1.Leave
         'データを元に書き換える
         If FromText(1) = True Then
             If m_blTextChanged Then
@@ -463,7 +463,7 @@ Public Class Form1
     End Sub
 
     Private Sub text2_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
-            textFreq2.Leave, textDuty2.Leave, textPhase2.Leave
+            textFreq2.Leave, textDuty2.Leave, textPhase2.Leave, textNum2.Leave
         'データを元に書き換える
         If FromText(2) = True Then
             If m_blTextChanged Then

@@ -1211,6 +1211,7 @@ namespace PwmSampleCS
 			//ハンドルをリリース
 			IO.TWB.Close(m_hDev);
 			m_hDev = (IntPtr)0;
+			m_blStart = false;
 			Connect.Enabled = true;
 			AddressConnect.Enabled = true;
 			Disconnect.Enabled = false;
