@@ -14,6 +14,9 @@
  *   TCLKA and timer 2 TCLKB in count modes (with sign in 2-phase mode only), as a 16-bit count.
  *   A started PWM channel armed with n pulses has n - floor(elapsed * frequency) left and stops
  *   by itself at 0; one without a count runs until its mode is set again.
+ * - Serial channels SCI0 and SCI1 loop their output back: what SCIWrite sends waits in the same
+ *   channel's receive queue. SCIReadStatus reports at most 128 waiting bytes at a time, the size
+ *   of the board's receive buffer; the rest follows at the next call.
  * - When TWB_TRACE names a file, every call appends one line to it: its name, its arguments, any
  *   data bytes in hex and the status it returns.
  */
@@ -29,6 +32,7 @@
 #define TW_INVALID_HANDLE      0x00000001u
 #define TW_DEVICE_NOT_FOUND    0x00000002u
 #define TW_INVALID_PARAMETER   0x00000006u
+#define TW_INVALID_BAUD_RATE   0x00000007u
 
 #define MAX_BOARDS  32
 #define MAX_HANDLES 64
@@ -47,12 +51,16 @@
 #define INIT_PORT_DIR  0x00000001u
 #define INIT_PORT_DATA 0x00000002u
 #define INIT_TIMER     0x00000010u
+#define INIT_SCI       0x00000040u
 #define INIT_PC        0x00000080u
 
 #define TIMER_DISABLE      0
 #define TIMER_PWM          1
 #define TIMER_COUNT_2PHASE 5
 #define PC_COUNT_SINGLE    3
+
+#define SCI_QUEUE   4096
+#define SCI_RECEIVE 128
 
 /* PC_BITS of the wrappers, in PC0..PC3 order. */
 static const int pc_bits[4] = { 0x10, 0x20, 0x02, 0x04 };
@@ -76,6 +84,10 @@ struct board {
 		int mode, started;
 		double count;
 	} pc[4];
+	struct {
+		int mode, baud, length;
+		unsigned char queue[SCI_QUEUE];
+	} sci[2];
 };
 
 struct inputs {
@@ -327,6 +339,8 @@ uint32_t TWB_Initialize(intptr_t h, uint32_t opt)
 		reset_timers(b);
 	if (opt & INIT_PC)
 		reset_counters(b);
+	if (opt & INIT_SCI)
+		b->sci[0].length = b->sci[1].length = 0;
 	return trace_end(TW_OK);
 }
 
@@ -666,5 +680,89 @@ uint32_t TWB_PCSetCnt(intptr_t h, int bits, int32_t count)
 	for (i = 0; i < 4; i++)
 		if (bits & pc_bits[i])
 			b->pc[i].count = count;
+	return trace_end(TW_OK);
+}
+
+/* ---- serial --------------------------------------------------------------------------------- */
+
+/* The baud codes of the wrappers' SCI_BAUD, 300 to 38400 bps. */
+static const int baud_codes[] = { 674, 592, 418, 336, 162, 80, 53, 40, 19 };
+
+static struct board *sci_board(intptr_t h, int ch, uint32_t *status)
+{
+	struct board *b = board_of(h);
+	*status = b == NULL ? TW_INVALID_HANDLE : ch < 0 || ch > 1 ? TW_INVALID_PARAMETER : TW_OK;
+	return *status == TW_OK ? b : NULL;
+}
+
+uint32_t TWB_SCISetMode(intptr_t h, int ch, int mode, int baud)
+{
+	uint32_t status;
+	struct board *b;
+	size_t i;
+	trace_begin("TWB_SCISetMode");
+	trace("h=%d ch=%d mode=0x%02X baud=%d", (int)h, ch, mode, baud);
+	if ((b = sci_board(h, ch, &status)) == NULL)
+		return trace_end(status);
+	if (mode & ~0x78)
+		return trace_end(TW_INVALID_PARAMETER);
+	for (i = 0; i < sizeof baud_codes / sizeof baud_codes[0] && baud_codes[i] != baud; i++)
+		;
+	if (i == sizeof baud_codes / sizeof baud_codes[0])
+		return trace_end(TW_INVALID_BAUD_RATE);
+	b->sci[ch].mode = mode;
+	b->sci[ch].baud = baud;
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_SCIWrite(intptr_t h, int ch, const unsigned char *data, int n)
+{
+	uint32_t status;
+	struct board *b;
+	trace_begin("TWB_SCIWrite");
+	trace("h=%d ch=%d n=%d", (int)h, ch, n);
+	trace_bytes("data", data, n);
+	if ((b = sci_board(h, ch, &status)) == NULL)
+		return trace_end(status);
+	if (n < 0 || (n > 0 && data == NULL))
+		return trace_end(TW_INVALID_PARAMETER);
+	if (n > SCI_QUEUE - b->sci[ch].length)
+		n = SCI_QUEUE - b->sci[ch].length;
+	memcpy(b->sci[ch].queue + b->sci[ch].length, data, (size_t)n);
+	b->sci[ch].length += n;
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_SCIReadStatus(intptr_t h, int ch, unsigned char *line, int *waiting)
+{
+	uint32_t status;
+	struct board *b;
+	trace_begin("TWB_SCIReadStatus");
+	trace("h=%d ch=%d", (int)h, ch);
+	if ((b = sci_board(h, ch, &status)) == NULL)
+		return trace_end(status);
+	*line = 0;
+	*waiting = b->sci[ch].length < SCI_RECEIVE ? b->sci[ch].length : SCI_RECEIVE;
+	trace("n=%d", *waiting);
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_SCIRead(intptr_t h, int ch, unsigned char *data, int n, int *read)
+{
+	uint32_t status;
+	struct board *b;
+	trace_begin("TWB_SCIRead");
+	trace("h=%d ch=%d n=%d", (int)h, ch, n);
+	if ((b = sci_board(h, ch, &status)) == NULL)
+		return trace_end(status);
+	if (n < 0 || (n > 0 && data == NULL))
+		return trace_end(TW_INVALID_PARAMETER);
+	if (n > b->sci[ch].length)
+		n = b->sci[ch].length;
+	memcpy(data, b->sci[ch].queue, (size_t)n);
+	memmove(b->sci[ch].queue, b->sci[ch].queue + n, (size_t)(b->sci[ch].length - n));
+	b->sci[ch].length -= n;
+	*read = n;
+	trace_bytes("data", data, n);
 	return trace_end(TW_OK);
 }

@@ -529,7 +529,8 @@ namespace SerialSampleCS
                 this.textSend.Text = this.textSend.Text.Replace("\r\n", "\r");
             }
 
-            Galvivik.IO.TWB.SCIWrite(m_hDev, SCI_CH, this.textSend.Text, this.textSend.Text.Length);
+            var ArraySend = System.Text.Encoding.GetEncoding(932).GetBytes(this.textSend.Text);
+            Galvivik.IO.TWB.SCIWrite(m_hDev, SCI_CH, ArraySend, ArraySend.Length);
 
             //送信窓を初期化してフォーカスを当てる
             this.textSend.Text = "";

@@ -502,9 +502,13 @@ namespace Galvivik.IO{
 		// Reads SCI data of specified size.
 		[ DllImport(@"TWB.dll", EntryPoint="TWB_SCIRead" ) ] 
 			public static extern STATUS SCIRead(IntPtr hDev, int Ch, [In, Out, MarshalAs(UnmanagedType.AsAny)] object pData, int nData, out int pnRead);
+		[ DllImport(@"TWB.dll", EntryPoint="TWB_SCIRead" ) ] 
+			public static extern STATUS SCIRead(IntPtr hDev, int Ch, [In, Out] byte[] pData, int nData, out int pnRead);
 		// Sends SCI data of specified size.
 		[ DllImport(@"TWB.dll", EntryPoint="TWB_SCIWrite" ) ] 
 			public static extern STATUS SCIWrite(IntPtr hDev, int Ch, [MarshalAs( UnmanagedType.AsAny )] object pData, int nData);
+		[ DllImport(@"TWB.dll", EntryPoint="TWB_SCIWrite" ) ] 
+			public static extern STATUS SCIWrite(IntPtr hDev, int Ch, byte[] pData, int nData);
 
 		// Sets delimiter to detect end of data when reading SCI data.
 		[ DllImport(@"TWB.dll", EntryPoint="TWB_SCISetDelimiter" ) ] 
