@@ -17,6 +17,12 @@
  * - Serial channels SCI0 and SCI1 loop their output back: what SCIWrite sends waits in the same
  *   channel's receive queue. SCIReadStatus reports at most 128 waiting bytes at a time, the size
  *   of the board's receive buffer; the rest follows at the next call.
+ * - Program and console: ATFDownload needs a readable file; before it, user commands answer
+ *   TW_ATF_STATUS. Each user command queues a 2-byte status word (0: done) for the next Read;
+ *   command 2 with 1024 bytes is the LCD image (8 pages of 128 column bytes). Read with nothing
+ *   queued answers TW_TIMEOUT.
+ * - Flash: blocks 0..3 of 4 KB at n*0x1000, erased (0xFF) at first; FlashWrite needs its bytes
+ *   erased and in range.
  * - When TWB_TRACE names a file, every call appends one line to it: its name, its arguments, any
  *   data bytes in hex and the status it returns.
  */
@@ -33,6 +39,11 @@
 #define TW_DEVICE_NOT_FOUND    0x00000002u
 #define TW_INVALID_PARAMETER   0x00000006u
 #define TW_INVALID_BAUD_RATE   0x00000007u
+#define TW_TIMEOUT             0xFFFF0001u
+#define TW_FILE_ERROR          0xFFFF0002u
+#define TW_FLASH_ERR_ADDRESS   0xFFFF0211u
+#define TW_FLASH_ERR_NOT_ERASED 0xFFFF0212u
+#define TW_ATF_STATUS          0xFFFFFE00u
 
 #define MAX_BOARDS  32
 #define MAX_HANDLES 64
@@ -62,6 +73,11 @@
 #define SCI_QUEUE   4096
 #define SCI_RECEIVE 128
 
+#define LCD_BYTES   1024
+#define FLASH_BLOCK 0x1000
+#define FLASH_BYTES (4 * FLASH_BLOCK)
+#define CONSOLE     64
+
 /* PC_BITS of the wrappers, in PC0..PC3 order. */
 static const int pc_bits[4] = { 0x10, 0x20, 0x02, 0x04 };
 
@@ -88,6 +104,11 @@ struct board {
 		int mode, baud, length;
 		unsigned char queue[SCI_QUEUE];
 	} sci[2];
+	int program_loaded;
+	int console_length;            /* bytes the board's program has queued for Read */
+	unsigned char console[CONSOLE];
+	unsigned char lcd[LCD_BYTES];
+	unsigned char flash[FLASH_BYTES];
 };
 
 struct inputs {
@@ -246,6 +267,7 @@ static struct board *find_board(int number, const char *address)
 		return NULL;
 	boards[free_slot]->number = number;
 	boards[free_slot]->last = now();
+	memset(boards[free_slot]->flash, 0xFF, FLASH_BYTES);
 	reset_counters(boards[free_slot]);
 	strcpy(boards[free_slot]->address, address);
 	return boards[free_slot];
@@ -764,5 +786,115 @@ uint32_t TWB_SCIRead(intptr_t h, int ch, unsigned char *data, int n, int *read)
 	b->sci[ch].length -= n;
 	*read = n;
 	trace_bytes("data", data, n);
+	return trace_end(TW_OK);
+}
+
+/* ---- program and console -------------------------------------------------------------------- */
+
+static uint32_t download(const char *name, intptr_t h, const char *file)
+{
+	struct board *b = board_of(h);
+	FILE *f;
+	trace_begin(name);
+	trace("h=%d file=%s", (int)h, file ? file : "(null)");
+	if (b == NULL)
+		return trace_end(TW_INVALID_HANDLE);
+	if (file == NULL || (f = fopen(file, "rb")) == NULL)
+		return trace_end(TW_FILE_ERROR);
+	fclose(f);
+	b->program_loaded = 1;
+	b->console_length = 0;
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_ATFDownload(intptr_t h, const char *file, const char *reserve)
+{
+	(void)reserve;
+	return download("TWB_ATFDownload", h, file);
+}
+
+uint32_t TWB_ATFDownloadA(intptr_t h, const char *file, const char *reserve)
+{
+	(void)reserve;
+	return download("TWB_ATFDownloadA", h, file);
+}
+
+uint32_t TWB_ATFUserCommand(intptr_t h, int command, uint32_t param1, uint32_t param2, const unsigned char *data, int n)
+{
+	struct board *b = board_of(h);
+	int done;
+	trace_begin("TWB_ATFUserCommand");
+	trace("h=%d command=%d param1=%u param2=%u n=%d", (int)h, command & 0xFFFF, param1, param2, n);
+	trace_bytes("data", data, n);
+	if (b == NULL)
+		return trace_end(TW_INVALID_HANDLE);
+	if (!b->program_loaded)
+		return trace_end(TW_ATF_STATUS);
+	if (n < 0 || (n > 0 && data == NULL))
+		return trace_end(TW_INVALID_PARAMETER);
+	done = (command & 0xFFFF) != 2 || n == LCD_BYTES;
+	if (done && (command & 0xFFFF) == 2)
+		memcpy(b->lcd, data, LCD_BYTES);
+	if (b->console_length + 2 <= CONSOLE) {
+		b->console[b->console_length++] = done ? 0 : 1;
+		b->console[b->console_length++] = 0;
+	}
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_Read(intptr_t h, unsigned char *data, int n, int *read)
+{
+	struct board *b = board_of(h);
+	trace_begin("TWB_Read");
+	trace("h=%d n=%d", (int)h, n);
+	if (b == NULL)
+		return trace_end(TW_INVALID_HANDLE);
+	if (n < 0 || (n > 0 && data == NULL))
+		return trace_end(TW_INVALID_PARAMETER);
+	if (b->console_length == 0)
+		return trace_end(TW_TIMEOUT);
+	if (n > b->console_length)
+		n = b->console_length;
+	memcpy(data, b->console, (size_t)n);
+	memmove(b->console, b->console + n, (size_t)(b->console_length - n));
+	b->console_length -= n;
+	if (read != NULL)
+		*read = n;
+	trace_bytes("data", data, n);
+	return trace_end(TW_OK);
+}
+
+/* ---- flash ---------------------------------------------------------------------------------- */
+
+uint32_t TWB_FlashEraseBlk(intptr_t h, int block)
+{
+	struct board *b = board_of(h);
+	trace_begin("TWB_FlashEraseBlk");
+	trace("h=%d block=%d", (int)h, block);
+	if (b == NULL)
+		return trace_end(TW_INVALID_HANDLE);
+	if (block < 0 || block >= FLASH_BYTES / FLASH_BLOCK)
+		return trace_end(TW_INVALID_PARAMETER);
+	memset(b->flash + block * FLASH_BLOCK, 0xFF, FLASH_BLOCK);
+	return trace_end(TW_OK);
+}
+
+uint32_t TWB_FlashWrite(intptr_t h, uint32_t address, const unsigned char *data, int n)
+{
+	struct board *b = board_of(h);
+	int i;
+	trace_begin("TWB_FlashWrite");
+	trace("h=%d address=0x%04X n=%d", (int)h, address, n);
+	trace_bytes("data", data, n);
+	if (b == NULL)
+		return trace_end(TW_INVALID_HANDLE);
+	if (n < 0 || (n > 0 && data == NULL))
+		return trace_end(TW_INVALID_PARAMETER);
+	if (address > FLASH_BYTES || (uint32_t)n > FLASH_BYTES - address)
+		return trace_end(TW_FLASH_ERR_ADDRESS);
+	for (i = 0; i < n; i++)
+		if (b->flash[address + i] != 0xFF)
+			return trace_end(TW_FLASH_ERR_NOT_ERASED);
+	memcpy(b->flash + address, data, (size_t)n);
 	return trace_end(TW_OK);
 }

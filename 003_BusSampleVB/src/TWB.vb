@@ -161,6 +161,9 @@ Module TWB
         MODE_FLASH = &H800000
         MODE_BUS16 = &H400000
         MODE_LEGACY = &H200000
+        TWB_OPEN_SINGLE = &H100
+        TWB_OPEN_NOSETPTR = &H200
+        TWB_DO_NOT_RESET = &H400
         LIST_UPDATE = 1
     End Enum
 
@@ -540,7 +543,9 @@ Module TWB
 
     Declare Function TWB_ATFUserCommand Lib "TWB.dll" (ByVal hDev As Integer, ByVal Command As Short, Optional ByVal Param1 As Integer = 0, Optional ByVal Param2 As Integer = 0, <MarshalAs(UnmanagedType.AsAny)> Optional ByVal pData As Object = Nothing, Optional ByVal nData As Integer = 0) As Integer
 
-    Declare Function TWB_ATFDownload Lib "TWB.dll" Alias "TWB_ATFDownloadA" (ByVal hDev As IntPtr, ByRef FilaName As String, Optional ByRef Reserve As String = Nothing) As Integer
+    Declare Function TWB_ATFUserCommand Lib "TWB.dll" (ByVal hDev As IntPtr, ByVal Command As Short, ByVal Param1 As Integer, ByVal Param2 As Integer, ByVal pData As Byte(), ByVal nData As Integer) As Integer
+
+    Declare Function TWB_ATFDownload Lib "TWB.dll" Alias "TWB_ATFDownloadA" (ByVal hDev As IntPtr, <MarshalAs(UnmanagedType.LPStr)> ByVal FilaName As String, <MarshalAs(UnmanagedType.LPStr)> Optional ByVal Reserve As String = Nothing) As Integer
 
     Declare Function TWB_PortBWrite Lib "TWB.dll" (ByVal hDev As IntPtr, ByVal Port As Integer, <MarshalAs(UnmanagedType.AsAny)> ByVal pData As Object, ByVal nData As Integer, Optional ByVal Inc As Integer = 1, Optional ByVal Dma As Integer = 0) As Integer
 
@@ -573,6 +578,8 @@ Module TWB
     Declare Function TWB_FlashEraseBlk Lib "TWB.dll" (ByVal hDev As IntPtr, ByVal Blk As Integer) As Integer
 
     Declare Function TWB_FlashWrite Lib "TWB.dll" (ByVal hDev As IntPtr, ByVal Address As Integer, <MarshalAs(UnmanagedType.AsAny)> ByVal pData As Object, ByVal nData As Integer) As Integer
+
+    Declare Function TWB_FlashWrite Lib "TWB.dll" (ByVal hDev As IntPtr, ByVal Address As UInteger, ByVal pData As Byte(), ByVal nData As Integer) As Integer
 
     Declare Function TWB_FlashRead Lib "TWB.dll" (ByVal hDev As IntPtr, ByVal Address As Integer, <Runtime.InteropServices.InAttribute(), Runtime.InteropServices.Out()> <MarshalAs(UnmanagedType.AsAny)> ByVal pData As Object, ByVal nData As Integer) As Integer
 

@@ -1,5 +1,3 @@
-Imports PortSampleVB
-
 Public Class PortSampleVBTests
     Private Shared Function Checks(ByVal form As Form, ByVal prefix As String, ByVal bits As Integer) As String
         Return String.Concat(Enumerable.Range(0, bits).Select(Function(i) If(Ui.Get(Of CheckBox)(form, prefix & i).Checked, "1", "0")))
@@ -7,7 +5,7 @@ Public Class PortSampleVBTests
 
     <Fact>
     Public Sub TickReadsInputPortsAndWritesOutputPorts()
-        Using board As New Board("P1 0xA5" & vbLf & "P2 0x3C" & vbLf & "P5 0x0F" & vbLf & "P4 0x81" & vbLf & "PA 0x42" & vbLf), form As Form1 = Ui.Open(New Form1())
+        Using board As New Board("P1 0xA5" & vbLf & "P2 0x3C" & vbLf & "P5 0x0F" & vbLf & "P4 0x81" & vbLf & "PA 0x42" & vbLf), form As PortSampleVB.Form1 = Ui.Open(New PortSampleVB.Form1())
             Ui.Get(Of Timer)(form, "Timer1").Enabled = False
             Ui.Type(form, "textNumber", board.Number.ToString())
             Assert.Empty(Ui.Run(Sub() Ui.Call(form, "Connect_Click")))

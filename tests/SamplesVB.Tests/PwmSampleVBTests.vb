@@ -1,8 +1,6 @@
-Imports PwmSampleVB
-
 Public Class PwmSampleVBTests
-    Private Shared Function Connected(ByVal board As Board) As Form1
-        Dim form As Form1 = Ui.Open(New Form1())
+    Private Shared Function Connected(ByVal board As Board) As PwmSampleVB.Form1
+        Dim form As PwmSampleVB.Form1 = Ui.Open(New PwmSampleVB.Form1())
         Ui.Type(form, "textNumber", board.Number.ToString())
         Assert.Empty(Ui.Run(Sub() Ui.Call(form, "Connect_Click")))
         Return form
@@ -31,7 +29,7 @@ Public Class PwmSampleVBTests
 
     <Fact>
     Public Sub CountTypedForChannel1ShowsItsPulsesAndStopsByItself()
-        Using board As New Board(), form As Form1 = Connected(board)
+        Using board As New Board(), form As PwmSampleVB.Form1 = Connected(board)
             Assert.EndsWith("opt=0xFFFFFFFF -> 0", board.Calls("TWB_Initialize").Single())
             Ui.Get(Of CheckBox)(form, "chkPwm1").Checked = True
             Ui.Get(Of CheckBox)(form, "chkEnableNum1").Checked = True
@@ -53,7 +51,7 @@ Public Class PwmSampleVBTests
 
     <Fact>
     Public Sub ChannelWithoutCountRunsUntilStopOrDisconnect()
-        Using board As New Board(), form As Form1 = Connected(board)
+        Using board As New Board(), form As PwmSampleVB.Form1 = Connected(board)
             Ui.Get(Of CheckBox)(form, "chkPwm0").Checked = True
             Start(form)
             Threading.Thread.Sleep(50)
@@ -72,7 +70,7 @@ Public Class PwmSampleVBTests
 
     <Fact>
     Public Sub TypedAndSliderValuesReachTheBoardAndBadTextIsPutBack()
-        Using board As New Board(), form As Form1 = Connected(board)
+        Using board As New Board(), form As PwmSampleVB.Form1 = Connected(board)
             Ui.Get(Of CheckBox)(form, "chkPwm2").Checked = True
             Enter(form, "textFreq2", "10")
             Assert.Equal("10000", Ui.Text(form, "textFreq2"))

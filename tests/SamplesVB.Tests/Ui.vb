@@ -1,8 +1,3 @@
-Imports System.Collections.Generic
-Imports System.IO
-Imports System.Linq
-Imports System.Reflection
-
 ''' <summary>
 ''' Drives a program's form as a user would: reads and sets its controls, calls its handlers and
 ''' answers the modal windows (message boxes and dialogs) that open meanwhile.

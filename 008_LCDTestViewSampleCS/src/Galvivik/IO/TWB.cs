@@ -142,6 +142,7 @@ namespace Galvivik.IO{
 			WORK_AS_FIRST        = 0x00040000,    // take the first device found
 			IF_USB_BOOT_PERIOD   = 0x00020000,    // wait for a USB device while it boots
 			IF_USB_NOWAIT        = 0x00010000,    // do not wait for a USB device
+			DO_NOT_RESET         = 0x00000400,    // reconnect without resetting the device
 			/// <summary>
 			/// Per its comment, this closes all open devices, so any handle held before the call
 			/// must not be used afterwards.
@@ -527,6 +528,8 @@ namespace Galvivik.IO{
 		// Executes "userCommand" function defined by user in an instruction module when downloading Flash.
 		[ DllImport(@"TWB.dll", EntryPoint="TWB_ATFUserCommand", CharSet=CharSet.Ansi) ] 
 			public static extern STATUS ATFUserCommand(IntPtr hDev, ushort Command, uint Param1, uint Param2, [MarshalAs( UnmanagedType.AsAny )] object pData, int nData);
+		[ DllImport(@"TWB.dll", EntryPoint="TWB_ATFUserCommand" ) ] 
+			public static extern STATUS ATFUserCommand(IntPtr hDev, ushort Command, uint Param1, uint Param2, byte[] pData, int nData);
 
 		// Writes Flash-information for the program to execute on Flash-type device.
 		[ DllImport(@"TWB.dll", EntryPoint="TWB_ATFDownload", CharSet=CharSet.Ansi) ] 
@@ -577,6 +580,8 @@ namespace Galvivik.IO{
 		// Writes arbitrary data to the specified address in the Flash.
 		[ DllImport(@"TWB.dll", EntryPoint="TWB_FlashWrite" ) ] 
 			public static extern STATUS FlashWrite(IntPtr hDev, uint Address, [MarshalAs( UnmanagedType.AsAny )] object pData, int nData);		
+		[ DllImport(@"TWB.dll", EntryPoint="TWB_FlashWrite" ) ] 
+			public static extern STATUS FlashWrite(IntPtr hDev, uint Address, byte[] pData, int nData);		
 		// Reads arbitrary data from the specified address in the Flash.
 		[ DllImport(@"TWB.dll", EntryPoint="TWB_FlashRead" ) ] 
 			public static extern STATUS FlashRead(IntPtr hDev, uint Address, [In, Out, MarshalAs( UnmanagedType.AsAny )] object pData, int nData);		
