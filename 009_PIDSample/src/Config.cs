@@ -61,8 +61,8 @@ namespace PIDSample
             // Rounds to one decimal, matching DecimalPlaces of the time controls.
             double start = Math.Round( (double)textTimeStart.Value, 1, MidpointRounding.AwayFromZero );
             double end = Math.Round( (double)textTimeEnd.Value, 1, MidpointRounding.AwayFromZero );
-            start = start / 0.5 * 0.5;
-            end = end / 0.5 * 0.5;
+            start = Math.Round( start / 0.5, MidpointRounding.AwayFromZero ) * 0.5;
+            end = Math.Round( end / 0.5, MidpointRounding.AwayFromZero ) * 0.5;
 
             if( start >= end )
             {

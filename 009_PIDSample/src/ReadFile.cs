@@ -109,8 +109,8 @@ namespace PIDSample
             // Value is the left edge and LargeChange the visible width, both in 0.1 s. Value 100
             // with LargeChange 200 shows 10.0 to 30.0 s.
             double dViewTimeMax = Math.Round((hsbarTime.Value + hsbarTime.LargeChange) / 10.0, 1, MidpointRounding.AwayFromZero);
-            dViewTimeMin = dViewTimeMin / 0.5 * 0.5;
-            dViewTimeMax = dViewTimeMax / 0.5 * 0.5;
+            dViewTimeMin = Math.Round(dViewTimeMin / 0.5, MidpointRounding.AwayFromZero) * 0.5;
+            dViewTimeMax = Math.Round(dViewTimeMax / 0.5, MidpointRounding.AwayFromZero) * 0.5;
 
             if (dViewTimeMin < 0) dViewTimeMin = 0;
             if (dViewTimeMax > m_dTotalTime) dViewTimeMax = m_dTotalTime;
@@ -172,8 +172,8 @@ namespace PIDSample
             //0.5秒単位に丸める
             double dViewTimeMin = Math.Round((double)textTimeStart.Value, 1, MidpointRounding.AwayFromZero);
             double dViewTimeMax = Math.Round((double)textTimeEnd.Value, 1, MidpointRounding.AwayFromZero);
-            dViewTimeMin = dViewTimeMin / 0.5 * 0.5;
-            dViewTimeMax = dViewTimeMax / 0.5 * 0.5;
+            dViewTimeMin = Math.Round(dViewTimeMin / 0.5, MidpointRounding.AwayFromZero) * 0.5;
+            dViewTimeMax = Math.Round(dViewTimeMax / 0.5, MidpointRounding.AwayFromZero) * 0.5;
 
             // An empty or reversed range is rejected by putting the last accepted values back.
             // Those writes raise this handler again.

@@ -12,6 +12,7 @@ namespace SamplesCS.Tests
 		[InlineData(typeof(PulseCountSampleCS.Form1))]
 		[InlineData(typeof(PwmSampleCS.Form1))]
 		[InlineData(typeof(SerialSampleCS.Form1))]
+		[InlineData(typeof(PIDSample.Form1))]
 		public void DeviceNumberMustBeANumberInRange(Type program)
 		{
 			using (var board = new Board())
