@@ -7,22 +7,13 @@ namespace SamplesCS.Tests
 {
 	public class AnalogSampleCSTests
 	{
-		private static Form1 Connected(Board board)
-		{
-			var form = Ui.Open(new Form1());
-			Ui.Get<Timer>(form, "timer1").Enabled = false;
-			Ui.Type(form, "textNumber", board.Number.ToString());
-			Assert.Empty(Ui.Run(() => Ui.Call(form, "Connect_Click")));
-			return form;
-		}
-
 		private static string[] Inputs(Form form) => new[] { "textAD0", "textAD1", "textAD2", "textAD3" }.Select(c => Ui.Text(form, c)).ToArray();
 
 		[Fact]
 		public void TickWritesTheSlidersShowsTheInputsAndQuitClosesTheDevice()
 		{
 			using (var board = new Board("AD0 1.25\nAD1 5\nAD2 0.625\nAD3 2.5\n")) {
-				var form = Connected(board);
+				var form = Ui.Connect(new Form1(), board, "timer1");
 				Assert.True(Ui.Get<Button>(form, "Disconnect").Enabled);
 				Ui.Get<TrackBar>(form, "trackDA0").Value = 128;
 				Ui.Get<TrackBar>(form, "trackDA1").Value = 255;
@@ -36,7 +27,7 @@ namespace SamplesCS.Tests
 				Assert.Single(board.Calls("TWB_Close"));
 
 				// A new connection to the board starts the sliders at what the board outputs.
-				using (var again = Connected(board)) {
+				using (var again = Ui.Connect(new Form1(), board, "timer1")) {
 					Assert.Equal(128, Ui.Get<TrackBar>(again, "trackDA0").Value);
 					Assert.Equal(255, Ui.Get<TrackBar>(again, "trackDA1").Value);
 					Ui.Call(again, "Disconnect_Click");
@@ -49,7 +40,7 @@ namespace SamplesCS.Tests
 		public void TemperatureOutsideTheThermistorRangeShowsErr()
 		{
 			using (var board = new Board("AD3 5\n"))
-			using (var form = Connected(board)) {
+			using (var form = Ui.Connect(new Form1(), board, "timer1")) {
 				Ui.Call(form, "timer1_Tick");
 				Assert.Equal("Err", Ui.Text(form, "textAD3"));
 			}

@@ -36,15 +36,6 @@ namespace SamplesCS.Tests
 			return path;
 		}
 
-		private static Form1 Connected(Board board)
-		{
-			var form = Ui.Open(new Form1());
-			Ui.Type(form, "textNumber", board.Number.ToString());
-			Assert.Empty(Ui.Run(() => Ui.Call(form, "Connect_Click")));
-			Assert.True(Ui.Get<Button>(form, "btnWrite").Enabled);
-			return form;
-		}
-
 		private static Action<Form> Reconnect(Board board) => dialog => {
 			Assert.IsType<FlashMode>(dialog);
 			Ui.Type(dialog, "textNumber", board.Number.ToString());
@@ -55,8 +46,9 @@ namespace SamplesCS.Tests
 		public void ConnectDownloadsTheProgramAndTestDisplaySendsTheImageInPageOrder()
 		{
 			using (var board = new Board())
-			using (var form = Connected(board)) {
+			using (var form = Ui.Connect(new Form1(), board)) {
 				Assert.EndsWith("LcdTestView.atf -> 0", board.Calls("TWB_ATFDownload").Single());
+				Assert.True(Ui.Get<Button>(form, "btnWrite").Enabled);
 				Assert.Contains("command=1 ", board.Calls("TWB_ATFUserCommand").Single());
 				string image = Monochrome(board);
 				Assert.Empty(Ui.Run(() => Ui.Call(form, "btnReference_Click"), Ui.ChooseFile(image)));
@@ -94,7 +86,7 @@ namespace SamplesCS.Tests
 		public void BitmapOfAnotherSizeOrInColourIsRefused()
 		{
 			using (var board = new Board())
-			using (var form = Connected(board)) {
+			using (var form = Ui.Connect(new Form1(), board)) {
 				Assert.Equal(new[] { "選択されたビットマップファイルの画像サイズは128×64ドットではありません。" },
 					Ui.Run(() => Ui.Call(form, "btnReference_Click"), Ui.ChooseFile(Monochrome(board, 64, 64))));
 				string colour = Path.Combine(board.Dir, "colour.bmp");
@@ -129,7 +121,7 @@ namespace SamplesCS.Tests
 		{
 			using (var board = new Board()) {
 				string image = Monochrome(board);
-				var form = Connected(board);
+				var form = Ui.Connect(new Form1(), board);
 				Ui.Run(() => Ui.Call(form, "btnReference_Click"), Ui.ChooseFile(image));
 				Ui.Get<ComboBox>(form, "comboEB").SelectedIndex = 1;
 				Ui.Get<ComboBox>(form, "comboArea").SelectedIndex = 2;

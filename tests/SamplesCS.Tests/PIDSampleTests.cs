@@ -10,14 +10,6 @@ namespace SamplesCS.Tests
 {
 	public class PIDSampleTests
 	{
-		private static Form1 Connected(Board board)
-		{
-			var form = Ui.Open(new Form1());
-			Ui.Type(form, "textNumber", board.Number.ToString());
-			Assert.Empty(Ui.Run(() => Ui.Call(form, "Connect_Click")));
-			return form;
-		}
-
 		private static void Ticks(Form1 form, int count)
 		{
 			for (int i = 0; i < count; i++)
@@ -40,7 +32,7 @@ namespace SamplesCS.Tests
 		public void ControlRunsPidOnTheThermistorAndStopTurnsTheHeaterOff()
 		{
 			using (var board = new Board("AD3 1.875\n"))
-			using (var form = Connected(board)) {
+			using (var form = Ui.Connect(new Form1(), board)) {
 				Assert.Equal(40m, Ui.Get<NumericUpDown>(form, "textTarget").Value);
 				Ui.Call(form, "btnStart_Click");
 				Assert.EndsWith("ch=0 mode=1 -> 0", board.Calls("TWB_TimerSetMode").Single());
@@ -81,7 +73,7 @@ namespace SamplesCS.Tests
 		public void CsvLogIsWrittenFromTheStartAndReadBackIntoReadFile()
 		{
 			using (var board = new Board("AD3 2.5\n"))
-			using (var form = Connected(board)) {
+			using (var form = Ui.Connect(new Form1(), board)) {
 				string csv = Path.Combine(board.Dir, "run.csv");
 				Ui.Get<CheckBox>(form, "chkLog").Checked = true;
 				Assert.Empty(Ui.Run(() => Ui.Call(form, "btnStart_Click"), Ui.ChooseFile(csv)));
@@ -147,7 +139,7 @@ namespace SamplesCS.Tests
 		public void SettingsShowTheRangesPutBackAReversedOneAndScrollToTheCountTime()
 		{
 			using (var board = new Board("AD3 2.5\n"))
-			using (var form = Connected(board)) {
+			using (var form = Ui.Connect(new Form1(), board)) {
 				Ui.Call(form, "btnConfig_Click");
 				using (var config = Application.OpenForms.OfType<Config>().Single()) {
 					Ui.Call(config, "Config_Activated");
@@ -185,7 +177,7 @@ namespace SamplesCS.Tests
 		public void ChartClickShowsTheSampleAndCanPickTheTarget()
 		{
 			using (var board = new Board("AD3 2.5\n"))
-			using (var form = Connected(board)) {
+			using (var form = Ui.Connect(new Form1(), board)) {
 				Ui.Call(form, "btnStart_Click");
 				Ticks(form, 2);
 				Ui.Call(form, "btnStop_Click");

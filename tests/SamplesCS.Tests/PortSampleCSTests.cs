@@ -14,10 +14,7 @@ namespace SamplesCS.Tests
 		public void TickReadsInputPortsAndWritesOutputPorts()
 		{
 			using (var board = new Board("P1 0xA5\nP2 0x3C\nP5 0x0F\nP4 0x81\nPA 0x42\n"))
-			using (var form = Ui.Open(new Form1())) {
-				Ui.Get<Timer>(form, "timer1").Enabled = false;
-				Ui.Type(form, "textNumber", board.Number.ToString());
-				Assert.Empty(Ui.Run(() => Ui.Call(form, "Connect_Click")));
+			using (var form = Ui.Connect(new Form1(), board, "timer1")) {
 				Ui.Call(form, "timer1_Tick_1");
 				Assert.Equal("10100101", Checks(form, "P1", 8));
 				Assert.Equal(new[] { "A5", "3C", "0F", "81", "42" }, new[] { "textP1", "textP2", "textP5", "textP4", "textPA" }.Select(c => Ui.Text(form, c)));

@@ -8,15 +8,6 @@ namespace SamplesCS.Tests
 {
 	public class PulseCountSampleCSTests
 	{
-		private static Form1 Connected(Board board)
-		{
-			var form = Ui.Open(new Form1());
-			Ui.Get<Timer>(form, "timer1").Enabled = false;
-			Ui.Type(form, "textNumber", board.Number.ToString());
-			Assert.Empty(Ui.Run(() => Ui.Call(form, "Connect_Click")));
-			return form;
-		}
-
 		private static int Count(Form form, string box) => int.Parse(Ui.Text(form, box));
 
 		/// <summary>A count that grew at rate for at least seconds and at most the watch's time.</summary>
@@ -31,7 +22,7 @@ namespace SamplesCS.Tests
 		{
 			using (var board = new Board("PC0 1000\nPC1 2000\nPC2 -500\nPC3 100\nTCLKA 100000\nTCLKB -1000\n")) {
 				var watch = Stopwatch.StartNew();
-				var form = Connected(board);
+				var form = Ui.Connect(new Form1(), board, "timer1");
 				Assert.EndsWith("bits=0x36 mode=3 -> 0", board.Calls("TWB_PCSetMode").Single());
 				Assert.EndsWith("bits=0x36 -> 0", board.Calls("TWB_PCStart").Single());
 				Assert.Equal(new[] { "ch=1 mode=2 -> 0", "ch=2 mode=2 -> 0" }, board.Calls("TWB_TimerSetMode").Select(c => c.Substring(c.IndexOf("ch="))));
@@ -63,7 +54,7 @@ namespace SamplesCS.Tests
 		public void ModeButtonsSetTheBoardAndAReconnectShowsTheStoredModes()
 		{
 			using (var board = new Board("TCLKB -1000\n")) {
-				using (var form = Connected(board)) {
+				using (var form = Ui.Connect(new Form1(), board, "timer1")) {
 					board.ClearTrace();
 					Ui.Get<RadioButton>(form, "radPC01Double").Checked = true;
 					Assert.EndsWith("bits=0x30 mode=1 -> 0", board.Calls("TWB_PCSetMode").Single());
@@ -77,7 +68,7 @@ namespace SamplesCS.Tests
 					Ui.Call(form, "Disconnect_Click");
 				}
 				board.ClearTrace();
-				using (var form = Connected(board)) {
+				using (var form = Ui.Connect(new Form1(), board, "timer1")) {
 					Assert.True(Ui.Get<RadioButton>(form, "radPC01Double").Checked);
 					Assert.True(Ui.Get<RadioButton>(form, "radT2Double").Checked);
 					Assert.True(Ui.Get<RadioButton>(form, "radPC23Single").Checked);

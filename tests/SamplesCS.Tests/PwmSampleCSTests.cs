@@ -8,14 +8,6 @@ namespace SamplesCS.Tests
 {
 	public class PwmSampleCSTests
 	{
-		private static Form1 Connected(Board board)
-		{
-			var form = Ui.Open(new Form1());
-			Ui.Type(form, "textNumber", board.Number.ToString());
-			Assert.Empty(Ui.Run(() => Ui.Call(form, "Connect_Click")));
-			return form;
-		}
-
 		/// <summary>Types into a box and leaves it, which raises its Leave handlers.</summary>
 		private static void Enter(Form form, string box, string text)
 		{
@@ -41,7 +33,7 @@ namespace SamplesCS.Tests
 		public void CountedChannelShowsItsPulsesAndStopsByItself()
 		{
 			using (var board = new Board())
-			using (var form = Connected(board)) {
+			using (var form = Ui.Connect(new Form1(), board)) {
 				Assert.EndsWith("opt=0xFFFFFFFF -> 0", board.Calls("TWB_Initialize").Single());
 				Ui.Get<CheckBox>(form, "chkPwm0").Checked = true;
 				Ui.Get<CheckBox>(form, "chkEnableNum0").Checked = true;
@@ -65,7 +57,7 @@ namespace SamplesCS.Tests
 		public void ChannelWithoutCountRunsUntilDisconnectAndAReconnectCanStartAgain()
 		{
 			using (var board = new Board())
-			using (var form = Connected(board)) {
+			using (var form = Ui.Connect(new Form1(), board)) {
 				Ui.Get<CheckBox>(form, "chkPwm1").Checked = true;
 				Start(form);
 				System.Threading.Thread.Sleep(50);
@@ -83,7 +75,7 @@ namespace SamplesCS.Tests
 		public void TypedAndSliderValuesReachTheBoardAndBadTextIsPutBack()
 		{
 			using (var board = new Board())
-			using (var form = Connected(board)) {
+			using (var form = Ui.Connect(new Form1(), board)) {
 				Ui.Get<CheckBox>(form, "chkPwm2").Checked = true;
 				Enter(form, "textFreq2", "10");
 				Assert.Equal("10000", Ui.Text(form, "textFreq2"));

@@ -7,15 +7,6 @@ namespace SamplesCS.Tests
 {
 	public class SerialSampleCSTests
 	{
-		private static Form1 Connected(Board board)
-		{
-			var form = Ui.Open(new Form1());
-			Ui.Get<Timer>(form, "timer1").Enabled = false;
-			Ui.Type(form, "textNumber", board.Number.ToString());
-			Assert.Empty(Ui.Run(() => Ui.Call(form, "Connect_Click")));
-			return form;
-		}
-
 		private static string SendAndReceive(Form form, string text)
 		{
 			Ui.Type(form, "textSend", text);
@@ -30,7 +21,7 @@ namespace SamplesCS.Tests
 		public void TypedTextIsSentOnSci0AndComesBackInTheReceiveBox()
 		{
 			using (var board = new Board())
-			using (var form = Connected(board)) {
+			using (var form = Ui.Connect(new Form1(), board, "timer1")) {
 				Assert.EndsWith("ch=0 mode=0x00 baud=80 -> 0", board.Calls("TWB_SCISetMode").Single());
 				Assert.True(Ui.Get<Button>(form, "btnSend").Enabled);
 				Assert.Equal("Hello 日本語\r\n", SendAndReceive(form, "Hello 日本語\r\n"));

@@ -101,6 +101,19 @@ namespace SamplesCS.Tests
 			Application.DoEvents();
 			return form;
 		}
+
+		/// <summary>
+		/// Shows the form, stops its timer if it names one (a test calls the tick itself) and
+		/// connects it to the board by number, which must show no message.
+		/// </summary>
+		public static T Connect<T>(T form, Board board, string timer = null) where T : Form
+		{
+			Open(form);
+			if (timer != null) Get<Timer>(form, timer).Enabled = false;
+			Type(form, "textNumber", board.Number.ToString());
+			Xunit.Assert.Empty(Run(() => Call(form, "Connect_Click")));
+			return form;
+		}
 	}
 
 	/// <summary>

@@ -1,12 +1,4 @@
 Public Class AnalogSampleVBTests
-    Private Shared Function Connected(ByVal board As Board) As AnalogSampleVB.Form1
-        Dim form As AnalogSampleVB.Form1 = Ui.Open(New AnalogSampleVB.Form1())
-        Ui.Get(Of Timer)(form, "Timer1").Enabled = False
-        Ui.Type(form, "textNumber", board.Number.ToString())
-        Assert.Empty(Ui.Run(Sub() Ui.Call(form, "Connect_Click")))
-        Return form
-    End Function
-
     Private Shared Function Inputs(ByVal form As Form) As String()
         Return New String() {"textAD0", "textAD1", "textAD2", "textAD3"}.Select(Function(c) Ui.Text(form, c)).ToArray()
     End Function
@@ -14,7 +6,7 @@ Public Class AnalogSampleVBTests
     <Fact>
     Public Sub TickWritesTheSlidersShowsTheInputsAndQuitClosesTheDevice()
         Using board As New Board("AD0 1.25" & vbLf & "AD1 5" & vbLf & "AD2 0.625" & vbLf & "AD3 2.5" & vbLf)
-            Dim form As AnalogSampleVB.Form1 = Connected(board)
+            Dim form As AnalogSampleVB.Form1 = Ui.Connect(New AnalogSampleVB.Form1(), board, "Timer1")
             Assert.True(Ui.Get(Of Button)(form, "Disconnect").Enabled)
             Ui.Get(Of TrackBar)(form, "trackDA0").Value = 128
             Ui.Get(Of TrackBar)(form, "trackDA1").Value = 255
@@ -28,7 +20,7 @@ Public Class AnalogSampleVBTests
             Assert.Single(board.Calls("TWB_Close"))
 
             ' A new connection to the board starts the sliders at what the board outputs.
-            Using again As AnalogSampleVB.Form1 = Connected(board)
+            Using again As AnalogSampleVB.Form1 = Ui.Connect(New AnalogSampleVB.Form1(), board, "Timer1")
                 Assert.Equal(128, Ui.Get(Of TrackBar)(again, "trackDA0").Value)
                 Assert.Equal(255, Ui.Get(Of TrackBar)(again, "trackDA1").Value)
                 Ui.Call(again, "Disconnect_Click")
@@ -39,7 +31,7 @@ Public Class AnalogSampleVBTests
 
     <Fact>
     Public Sub TemperatureOutsideTheThermistorRangeShowsErr()
-        Using board As New Board("AD3 0.1" & vbLf), form As AnalogSampleVB.Form1 = Connected(board)
+        Using board As New Board("AD3 0.1" & vbLf), form As AnalogSampleVB.Form1 = Ui.Connect(New AnalogSampleVB.Form1(), board, "Timer1")
             Ui.Call(form, "Timer1_Tick")
             Assert.Equal("Err", Ui.Text(form, "textAD3"))
         End Using

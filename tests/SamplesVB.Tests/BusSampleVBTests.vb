@@ -1,16 +1,9 @@
 Public Class BusSampleVBTests
     Private Shared ReadOnly Pattern() As String = {"3F", "06", "5B", "4F", "66", "6D", "7D", "27", "7F", "6F"}
 
-    Private Shared Function Connected(ByVal board As Board) As BusSampleVB.Form1
-        Dim form As BusSampleVB.Form1 = Ui.Open(New BusSampleVB.Form1())
-        Ui.Type(form, "textNumber", board.Number.ToString())
-        Assert.Empty(Ui.Run(Sub() Ui.Call(form, "Connect_Click")))
-        Return form
-    End Function
-
     <Fact>
     Public Sub StopwatchShowsOnTheDisplayUntilStop()
-        Using board As New Board(), form As BusSampleVB.Form1 = Connected(board)
+        Using board As New Board(), form As BusSampleVB.Form1 = Ui.Connect(New BusSampleVB.Form1(), board)
             Assert.EndsWith("opt=0x00000004 -> 0", board.Calls("TWB_Initialize").Single())
             Assert.Contains("bits=3 -> 0", board.Calls("TWB_BusEnableAddress").Single())
             Ui.Call(form, "btnStart_Click")
@@ -29,7 +22,7 @@ Public Class BusSampleVBTests
 
     <Fact>
     Public Sub TypedValueIsShownInTenthsAndABadOneIsPutBack()
-        Using board As New Board(), form As BusSampleVB.Form1 = Connected(board)
+        Using board As New Board(), form As BusSampleVB.Form1 = Ui.Connect(New BusSampleVB.Form1(), board)
             Ui.Type(form, "textOutNumber", "12.34")
             Ui.Call(form, "textOutNumber_Leave")
             Assert.Equal("12.3", Ui.Text(form, "textOutNumber"))

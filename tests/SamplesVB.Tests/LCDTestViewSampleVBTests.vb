@@ -28,19 +28,6 @@ Public Class LCDTestViewSampleVBTests
         Return "10.0.1." & (board.Number Mod 256)
     End Function
 
-    Private Shared Function Connected(ByVal board As Board, Optional ByVal byAddress As Boolean = False) As LCDTestViewSampleVB.Form1
-        Dim form As LCDTestViewSampleVB.Form1 = Ui.Open(New LCDTestViewSampleVB.Form1())
-        If byAddress Then
-            Ui.Type(form, "textAddress", Address(board))
-            Assert.Empty(Ui.Run(Sub() Ui.Call(form, "btnAddressConnect_Click")))
-        Else
-            Ui.Type(form, "textNumber", board.Number.ToString())
-            Assert.Empty(Ui.Run(Sub() Ui.Call(form, "btnConnect_Click")))
-        End If
-        Assert.True(Ui.Get(Of Button)(form, "btnWrite").Enabled)
-        Return form
-    End Function
-
     Private Shared Function Reconnect(ByVal board As Board) As Action(Of Form)
         Return Sub(dialog)
                    Assert.IsType(Of LCDTestViewSampleVB.FlashMode)(dialog)
@@ -51,8 +38,9 @@ Public Class LCDTestViewSampleVBTests
 
     <Fact>
     Public Sub ConnectDownloadsTheProgramAndTestDisplaySendsTheImageInPageOrder()
-        Using board As New Board(), form As LCDTestViewSampleVB.Form1 = Connected(board)
+        Using board As New Board(), form As LCDTestViewSampleVB.Form1 = Ui.Connect(New LCDTestViewSampleVB.Form1(), board, handler:="btnConnect_Click")
             Assert.EndsWith("LcdTestView.atf -> 0", board.Calls("TWB_ATFDownloadA").Single())
+            Assert.True(Ui.Get(Of Button)(form, "btnWrite").Enabled)
             Assert.Contains("command=1 ", board.Calls("TWB_ATFUserCommand").Single())
             Dim image As String = Monochrome(board)
             Assert.Empty(Ui.Run(Sub() Ui.Call(form, "btnReference_Click"), Ui.ChooseFile(image)))
@@ -89,7 +77,7 @@ Public Class LCDTestViewSampleVBTests
 
     <Fact>
     Public Sub BitmapOfAnotherSizeOrInColourIsRefused()
-        Using board As New Board(), form As LCDTestViewSampleVB.Form1 = Connected(board)
+        Using board As New Board(), form As LCDTestViewSampleVB.Form1 = Ui.Connect(New LCDTestViewSampleVB.Form1(), board, handler:="btnConnect_Click")
             Assert.Equal(New String() {"選択されたビットマップファイルの画像サイズは128×64ドットではありません。"},
                          Ui.Run(Sub() Ui.Call(form, "btnReference_Click"), Ui.ChooseFile(Monochrome(board, 128, 32))))
             Dim colour As String = Path.Combine(board.Dir, "colour.bmp")
@@ -122,7 +110,9 @@ Public Class LCDTestViewSampleVBTests
     Public Sub WriteNeedsAnErasedPlaceAndEraseMakesItWritableAgain()
         Using board As New Board()
             Dim image As String = Monochrome(board)
-            Dim form As LCDTestViewSampleVB.Form1 = Connected(board, True)
+            Dim form As LCDTestViewSampleVB.Form1 = Ui.Open(New LCDTestViewSampleVB.Form1())
+            Ui.Type(form, "textAddress", Address(board))
+            Assert.Empty(Ui.Run(Sub() Ui.Call(form, "btnAddressConnect_Click")))
             Ui.Run(Sub() Ui.Call(form, "btnReference_Click"), Ui.ChooseFile(image))
             Ui.Get(Of ComboBox)(form, "comboEB").SelectedIndex = 1
             Ui.Get(Of ComboBox)(form, "comboArea").SelectedIndex = 2

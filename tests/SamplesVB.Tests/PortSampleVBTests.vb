@@ -5,10 +5,7 @@ Public Class PortSampleVBTests
 
     <Fact>
     Public Sub TickReadsInputPortsAndWritesOutputPorts()
-        Using board As New Board("P1 0xA5" & vbLf & "P2 0x3C" & vbLf & "P5 0x0F" & vbLf & "P4 0x81" & vbLf & "PA 0x42" & vbLf), form As PortSampleVB.Form1 = Ui.Open(New PortSampleVB.Form1())
-            Ui.Get(Of Timer)(form, "Timer1").Enabled = False
-            Ui.Type(form, "textNumber", board.Number.ToString())
-            Assert.Empty(Ui.Run(Sub() Ui.Call(form, "Connect_Click")))
+        Using board As New Board("P1 0xA5" & vbLf & "P2 0x3C" & vbLf & "P5 0x0F" & vbLf & "P4 0x81" & vbLf & "PA 0x42" & vbLf), form As PortSampleVB.Form1 = Ui.Connect(New PortSampleVB.Form1(), board, "Timer1")
             Ui.Call(form, "Timer1_Tick")
             Assert.Equal("10100101", Checks(form, "P1", 8))
             Assert.Equal(New String() {"A5", "3C", "F", "81", "42"}, New String() {"textP1", "textP2", "textP5", "textP4", "textPA"}.Select(Function(c) Ui.Text(form, c)))

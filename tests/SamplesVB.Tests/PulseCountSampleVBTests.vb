@@ -1,12 +1,4 @@
 Public Class PulseCountSampleVBTests
-    Private Shared Function Connected(ByVal board As Board) As PulseCountSampleVB.Form1
-        Dim form As PulseCountSampleVB.Form1 = Ui.Open(New PulseCountSampleVB.Form1())
-        Ui.Get(Of Timer)(form, "Timer1").Enabled = False
-        Ui.Type(form, "textNumber", board.Number.ToString())
-        Assert.Empty(Ui.Run(Sub() Ui.Call(form, "Connect_Click")))
-        Return form
-    End Function
-
     Private Shared Function Count(ByVal form As Form, ByVal box As String) As Integer
         Return Integer.Parse(Ui.Text(form, box))
     End Function
@@ -21,7 +13,7 @@ Public Class PulseCountSampleVBTests
     Public Sub FreshBoardCountsEveryTickAndClearButtonsZeroTheirCounters()
         Using board As New Board("PC0 1000" & vbLf & "PC1 2000" & vbLf & "PC2 -500" & vbLf & "PC3 100" & vbLf & "TCLKA 100000" & vbLf & "TCLKB -1000" & vbLf)
             Dim watch As Stopwatch = Stopwatch.StartNew()
-            Using form As PulseCountSampleVB.Form1 = Connected(board)
+            Using form As PulseCountSampleVB.Form1 = Ui.Connect(New PulseCountSampleVB.Form1(), board, "Timer1")
                 Assert.EndsWith("bits=0x36 mode=3 -> 0", board.Calls("TWB_PCSetMode").Single())
                 Assert.EndsWith("bits=0x36 -> 0", board.Calls("TWB_PCStart").Single())
                 Assert.Equal(New String() {"ch=1 mode=2 -> 0", "ch=2 mode=2 -> 0"}, board.Calls("TWB_TimerSetMode").Select(Function(c) c.Substring(c.IndexOf("ch="))))
@@ -53,7 +45,7 @@ Public Class PulseCountSampleVBTests
     <Fact>
     Public Sub ModeButtonsSetTheBoardAndAReconnectShowsTheStoredModes()
         Using board As New Board("TCLKB -1000" & vbLf)
-            Using form As PulseCountSampleVB.Form1 = Connected(board)
+            Using form As PulseCountSampleVB.Form1 = Ui.Connect(New PulseCountSampleVB.Form1(), board, "Timer1")
                 board.ClearTrace()
                 Ui.Get(Of RadioButton)(form, "radPC23Double").Checked = True
                 Assert.EndsWith("bits=0x06 mode=1 -> 0", board.Calls("TWB_PCSetMode").Single())
@@ -66,7 +58,7 @@ Public Class PulseCountSampleVBTests
                 Assert.True(Count(form, "textTimer2") < 0)
                 Ui.Call(form, "Disconnect_Click")
             End Using
-            Using form As PulseCountSampleVB.Form1 = Connected(board)
+            Using form As PulseCountSampleVB.Form1 = Ui.Connect(New PulseCountSampleVB.Form1(), board, "Timer1")
                 Assert.True(Ui.Get(Of RadioButton)(form, "radPC23Double").Checked)
                 Assert.True(Ui.Get(Of RadioButton)(form, "radT2Double").Checked)
                 Assert.True(Ui.Get(Of RadioButton)(form, "radPC01Single").Checked)

@@ -1,11 +1,4 @@
 Public Class PwmSampleVBTests
-    Private Shared Function Connected(ByVal board As Board) As PwmSampleVB.Form1
-        Dim form As PwmSampleVB.Form1 = Ui.Open(New PwmSampleVB.Form1())
-        Ui.Type(form, "textNumber", board.Number.ToString())
-        Assert.Empty(Ui.Run(Sub() Ui.Call(form, "Connect_Click")))
-        Return form
-    End Function
-
     ''' <summary>Types into a box and leaves it, which raises its Leave handlers.</summary>
     Private Shared Sub Enter(ByVal form As Form, ByVal box As String, ByVal text As String)
         Ui.Type(form, box, text)
@@ -29,7 +22,7 @@ Public Class PwmSampleVBTests
 
     <Fact>
     Public Sub CountTypedForChannel1ShowsItsPulsesAndStopsByItself()
-        Using board As New Board(), form As PwmSampleVB.Form1 = Connected(board)
+        Using board As New Board(), form As PwmSampleVB.Form1 = Ui.Connect(New PwmSampleVB.Form1(), board)
             Assert.EndsWith("opt=0xFFFFFFFF -> 0", board.Calls("TWB_Initialize").Single())
             Ui.Get(Of CheckBox)(form, "chkPwm1").Checked = True
             Ui.Get(Of CheckBox)(form, "chkEnableNum1").Checked = True
@@ -51,7 +44,7 @@ Public Class PwmSampleVBTests
 
     <Fact>
     Public Sub ChannelWithoutCountRunsUntilStopOrDisconnect()
-        Using board As New Board(), form As PwmSampleVB.Form1 = Connected(board)
+        Using board As New Board(), form As PwmSampleVB.Form1 = Ui.Connect(New PwmSampleVB.Form1(), board)
             Ui.Get(Of CheckBox)(form, "chkPwm0").Checked = True
             Start(form)
             Threading.Thread.Sleep(50)
@@ -70,7 +63,7 @@ Public Class PwmSampleVBTests
 
     <Fact>
     Public Sub TypedAndSliderValuesReachTheBoardAndBadTextIsPutBack()
-        Using board As New Board(), form As PwmSampleVB.Form1 = Connected(board)
+        Using board As New Board(), form As PwmSampleVB.Form1 = Ui.Connect(New PwmSampleVB.Form1(), board)
             Ui.Get(Of CheckBox)(form, "chkPwm2").Checked = True
             Enter(form, "textFreq2", "10")
             Assert.Equal("10000", Ui.Text(form, "textFreq2"))

@@ -93,6 +93,18 @@ Friend Module Ui
         Application.DoEvents()
         Return form
     End Function
+
+    ''' <summary>
+    ''' Shows the form, stops its timer if it names one (a test calls the tick itself) and
+    ''' connects it to the board by number, which must show no message.
+    ''' </summary>
+    Public Function Connect(Of T As Form)(ByVal form As T, ByVal board As Board, Optional ByVal timer As String = Nothing, Optional ByVal handler As String = "Connect_Click") As T
+        Open(form)
+        If timer IsNot Nothing Then [Get](Of Timer)(form, timer).Enabled = False
+        Type(form, "textNumber", board.Number.ToString())
+        Assert.Empty(Run(Sub() [Call](form, handler)))
+        Return form
+    End Function
 End Module
 
 ''' <summary>
