@@ -168,7 +168,12 @@ namespace SamplesCS.Tests
 					Assert.Equal(new[] { 0, 60.0 }, Range(time));
 					Assert.Equal(new[] { 20, 60.0 }, Range(form.chartTemperature.ChartAreas[0].AxisY));
 					Assert.Equal(new[] { "0.0", "0.00", "0.0" }, new[] { "textCursorTime", "textCursorTemperature", "textCursorDuty" }.Select(c => Ui.Text(form, c)));
-					Ui.Call(form, "btnStop_Click");
+
+					// A disconnect during control turns the heater off first.
+					Ui.Call(form, "Disconnect_Click");
+					Assert.Contains(board.Calls("TWB_PortWrite"), c => c.Contains("port=0x00FFFFD9 data=0x00 mask=0x54"));
+					Assert.Single(board.Calls("TWB_Close"));
+					Assert.False(form.m_blStartPwm);
 				}
 			}
 		}
@@ -177,7 +182,10 @@ namespace SamplesCS.Tests
 		public void ChartClickShowsTheSampleAndCanPickTheTarget()
 		{
 			using (var board = new Board("AD3 2.5\n"))
-			using (var form = Ui.Connect(new Form1(), board)) {
+			using (var form = Ui.Open(new Form1())) {
+				Assert.Equal(new[] { "デバイスに接続できません。" }, Ui.Run(() => Ui.Call(form, "AddressConnect_Click")));
+				Ui.Type(form, "textAddress", "192.168.1.9");
+				Assert.Empty(Ui.Run(() => Ui.Call(form, "AddressConnect_Click")));
 				Ui.Call(form, "btnStart_Click");
 				Ticks(form, 2);
 				Ui.Call(form, "btnStop_Click");
