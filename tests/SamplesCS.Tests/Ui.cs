@@ -26,15 +26,6 @@ namespace SamplesCS.Tests
 			throw new MissingMemberException(owner.GetType().Name, name);
 		}
 
-		public static void Set(object owner, string name, object value)
-		{
-			for (Type t = owner.GetType(); t != null; t = t.BaseType) {
-				FieldInfo f = t.GetField(name, All | BindingFlags.DeclaredOnly);
-				if (f != null) { f.SetValue(owner, value); return; }
-			}
-			throw new MissingMemberException(owner.GetType().Name, name);
-		}
-
 		public static string Text(object owner, string control) => Get<Control>(owner, control).Text;
 
 		public static void Type(object owner, string control, string text) => Get<Control>(owner, control).Text = text;
