@@ -205,6 +205,9 @@ Public Class Form1
                                 ' &H15 = T2_1PHASE Or PC01_1PHASE Or PC23_1PHASE (&H1 + &H4 +
                                 ' &H10). The mask of 255 writes the whole byte.
                                 ret = TWB.TWB_PortWrite(m_hDev, TWB.TWB_WPORT.USER_STATUS, status, 255)
+                                radT2Single.Checked = True
+                                radPC01Single.Checked = True
+                                radPC23Single.Checked = True
                             End If
                         End If
                     End If
@@ -216,12 +219,18 @@ Public Class Form1
                     ' That raises the Single handler, which, with m_hDev already set, applies the
                     ' mode on the device again and rewrites its bits.
                     radT2Double.Checked = True
+                Else
+                    radT2Single.Checked = True
                 End If
                 If (status And PC01_2PHASE) <> 0 Then
                     radPC01Double.Checked = True
+                Else
+                    radPC01Single.Checked = True
                 End If
                 If (status And PC23_2PHASE) <> 0 Then
                     radPC23Double.Checked = True
+                Else
+                    radPC23Single.Checked = True
                 End If
             End If
         End If

@@ -892,6 +892,9 @@ namespace PulseCountSampleCS
 				{
 					return tw_status;
 				}
+				radT2Single.Checked = true;
+				radPC01Single.Checked = true;
+				radPC23Single.Checked = true;
 			}
 			else
 			{
@@ -908,7 +911,7 @@ namespace PulseCountSampleCS
 				}
 				else
 				{
-					radT2Double.Checked = false;
+					radT2Single.Checked = true;
 				}
 				
 				// PC01 モード
@@ -918,7 +921,7 @@ namespace PulseCountSampleCS
 				}
 				else
 				{
-					radPC01Double.Checked = false;
+					radPC01Single.Checked = true;
 				}
 				
 				// PC23 モード
@@ -928,7 +931,7 @@ namespace PulseCountSampleCS
 				}
 				else
 				{
-					radPC23Double.Checked = false;
+					radPC23Single.Checked = true;
 				}
 			}
 			return TWB.STATUS.TW_OK;

@@ -74,6 +74,15 @@ namespace SamplesCS.Tests
 					Assert.True(Ui.Get<RadioButton>(form, "radPC23Single").Checked);
 					Assert.Empty(board.Calls("TWB_PCSetMode"));
 					Assert.True(Ui.Get<Button>(form, "btnClearPC23").Enabled);
+
+					// Another board shows its own modes: single-phase when set up fresh, and when stored.
+					int other = board.Number + 5000;
+					foreach (int number in new[] { other, board.Number, other }) {
+						Ui.Call(form, "Disconnect_Click");
+						Ui.Type(form, "textNumber", number.ToString());
+						Assert.Empty(Ui.Run(() => Ui.Call(form, "Connect_Click")));
+						Assert.Equal(number == other, Ui.Get<RadioButton>(form, "radPC01Single").Checked && Ui.Get<RadioButton>(form, "radT2Single").Checked);
+					}
 				}
 			}
 		}

@@ -63,6 +63,15 @@ Public Class PulseCountSampleVBTests
                 Assert.True(Ui.Get(Of RadioButton)(form, "radT2Double").Checked)
                 Assert.True(Ui.Get(Of RadioButton)(form, "radPC01Single").Checked)
                 Assert.True(Ui.Get(Of Button)(form, "btnClearPC23").Enabled)
+
+                ' Another board shows its own modes: single-phase when set up fresh, and when stored.
+                Dim other As Integer = board.Number + 5000
+                For Each number As Integer In {other, board.Number, other}
+                    Ui.Call(form, "Disconnect_Click")
+                    Ui.Type(form, "textNumber", number.ToString())
+                    Assert.Empty(Ui.Run(Sub() Ui.Call(form, "Connect_Click")))
+                    Assert.Equal(number = other, Ui.Get(Of RadioButton)(form, "radPC23Single").Checked AndAlso Ui.Get(Of RadioButton)(form, "radT2Single").Checked)
+                Next
             End Using
         End Using
     End Sub
