@@ -22,6 +22,7 @@ namespace PIDSample
         private const double SAMPLE_TIME = 0.5;       // 制御周期[sec]
         private const double PWM_FREQUENCY = 10000;   // PWMの周波数[Hz]
         private const int PWM_CH = 0;                 // ヒーターをつないだタイマのチャンネル
+        private const double MAX_TIME = 3600;         // 設定とCSV読込みの時間ボックスが扱える最長時間[sec]
 
         private IntPtr m_hDev;
         /// <summary>
@@ -33,12 +34,14 @@ namespace PIDSample
         public double m_dCountTime;
         private double m_dIntegral;
         private double m_dLastError;
+        private Config m_Config;
 
         public Form1()
         {
             InitializeComponent();
             m_hDev = IntPtr.Zero;
             m_blAutoScroll = true;
+            m_Config = new Config(this);
 
             //表示範囲設定
             SetChartViewArea(chartTemperature.ChartAreas[0].AxisX, 60, 0);
@@ -131,6 +134,8 @@ namespace PIDSample
             btnStart.Enabled = (m_hDev != IntPtr.Zero && !m_blStartPwm);
             btnStop.Enabled = m_blStartPwm;
             chkLog.Enabled = !m_blStartPwm;
+            //制御中は目標温度を変えない(CSVの1行目の目標温度が制御全体の値になる)
+            textTarget.Enabled = !m_blStartPwm;
         }
 
         #region 温度制御
@@ -220,6 +225,9 @@ namespace PIDSample
                 return;
             m_dCountTime += SAMPLE_TIME;
             Sample();
+            //最長時間に達したら、停止ボタンと同じく制御を終える
+            if (m_blStartPwm && m_dCountTime >= MAX_TIME)
+                btnStop_Click(null, null);
         }
 
         /// <summary>
@@ -275,8 +283,16 @@ namespace PIDSample
             while (m_blAutoScroll && m_dCountTime > axisTime.Maximum) {
                 double dWidth = axisTime.Maximum - axisTime.Minimum;
                 double dMax = axisTime.Maximum + dWidth, dMin = axisTime.Minimum + dWidth;
+                //窓の終わりは設定ダイアログの時間ボックスの最大値MAX_TIMEまで
+                if (dMax > MAX_TIME) {
+                    dMin -= dMax - MAX_TIME;
+                    dMax = MAX_TIME;
+                }
                 SetChartViewArea(chartTemperature.ChartAreas[0].AxisX, dMax, dMin);
                 SetChartViewArea(chartDuty.ChartAreas[0].AxisX, dMax, dMin);
+                // Config's CheckBox_CheckedChanged caps the start box at the count time of that
+                // moment; it is raised with the window, so that the next activation can load it.
+                m_Config.textTimeStart.Maximum = Math.Max(m_Config.textTimeStart.Maximum, (decimal)m_dCountTime);
             }
         }
 
@@ -289,7 +305,8 @@ namespace PIDSample
         #region 設定とCSV読込み
         private void btnConfig_Click(object sender, EventArgs e)
         {
-            new Config(this).Show();
+            //設定ダイアログはひとつを使い回す(閉じるボタンのCloseではダイアログは破棄されない)
+            m_Config.ShowDialog(this);
         }
 
         /// <summary>
@@ -309,8 +326,9 @@ namespace PIDSample
                 string[] lines = File.ReadAllLines(dlg.FileName).Where(line => line.Trim().Length > 0).ToArray();
                 dTargetTemperature = double.Parse(lines[0], CultureInfo.InvariantCulture);
                 dControlData = lines.Skip(1).SelectMany(line => line.Split(',').Select(item => double.Parse(item, CultureInfo.InvariantCulture))).ToArray();
-                // ReadFile expects one triple per 0.5 s from 0 to the last time.
+                // ReadFile expects one triple per 0.5 s from 0 to the last time, at most MAX_TIME.
                 if (dControlData.Length < 3 || lines.Length - 1 != dControlData.Length / 3
+                    || dControlData[dControlData.Length - 3] > MAX_TIME
                     || Enumerable.Range(0, dControlData.Length / 3).Any(i => dControlData[i * 3] != i * SAMPLE_TIME))
                     throw new FormatException();
             } catch (Exception) {
@@ -346,9 +364,9 @@ namespace PIDSample
             if (nPointIndex < chartTemperature.Series[0].Points.Count)
                 UpdateCursorBox(dCursorX, chartTemperature.Series[0].Points[nPointIndex].YValues[0], chartDuty.Series[0].Points[nPointIndex].YValues[0]);
 
-            //カーソルで目標値を選択
+            //カーソルで目標値を選択(制御中は変えない)
             double dCursorY = chart.ChartAreas[0].CursorY.Position;
-            if (chart == chartTemperature && chart.ChartAreas[0].CursorY.IsUserEnabled && !double.IsNaN(dCursorY))
+            if (chart == chartTemperature && chart.ChartAreas[0].CursorY.IsUserEnabled && !double.IsNaN(dCursorY) && !m_blStartPwm)
                 textTarget.Value = Math.Max(textTarget.Minimum, Math.Min(textTarget.Maximum, (decimal)dCursorY));
         }
 

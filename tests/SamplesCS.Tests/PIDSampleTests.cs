@@ -28,6 +28,17 @@ namespace SamplesCS.Tests
 			Ui.Call(chart, "OnClick", EventArgs.Empty);
 		}
 
+		/// <summary>
+		/// Opens the settings with 設定 and closes them with 閉じる. Without a window manager the
+		/// dialog gets no Activated event, so a test calls Config_Activated itself.
+		/// </summary>
+		private static Config Settings(Form1 form)
+		{
+			Config config = null;
+			Ui.Run(() => Ui.Call(form, "btnConfig_Click"), f => { config = (Config)f; Ui.Call(f, "CloseBtn_Click"); });
+			return config;
+		}
+
 		[Fact]
 		public void ControlRunsPidOnTheThermistorAndStopTurnsTheHeaterOff()
 		{
@@ -93,8 +104,12 @@ namespace SamplesCS.Tests
 					Assert.Equal("40.00", Ui.Text(readFile, "textCursorTarget"));
 				}
 
+				// A gap in the times, and a log longer than the 3600 s that ReadFile takes, are refused.
 				File.WriteAllText(csv, "40.00\n0.0,25.00,100.00\n1.0,25.00,100.00\n");
 				Assert.Equal(new[] { "CSVファイルを読み込めませんでした。" }, Ui.Run(() => Ui.Call(form, "btnReadFile_Click"), Ui.ChooseFile(csv)));
+				File.WriteAllLines(csv, new[] { "40.00" }.Concat(Enumerable.Range(0, 7202).Select(i => $"{i * 0.5:0.0},25.00,100.00")));
+				Assert.Equal(new[] { "CSVファイルを読み込めませんでした。" }, Ui.Run(() => Ui.Call(form, "btnReadFile_Click"), Ui.ChooseFile(csv)));
+				Assert.Empty(Application.OpenForms.OfType<ReadFile>());
 			}
 		}
 
@@ -140,8 +155,7 @@ namespace SamplesCS.Tests
 		{
 			using (var board = new Board("AD3 2.5\n"))
 			using (var form = Ui.Connect(new Form1(), board)) {
-				Ui.Call(form, "btnConfig_Click");
-				using (var config = Application.OpenForms.OfType<Config>().Single()) {
+				using (var config = Settings(form)) {
 					Ui.Call(config, "Config_Activated");
 					Assert.Equal(new[] { 0, 60m, 20, 60, 0, 100 }, new[] { config.textTimeStart, config.textTimeEnd, config.textTempStart, config.textTempEnd, config.textDutyStart, config.textDutyEnd }.Select(n => n.Value));
 					Assert.True(config.IsAutoScroll.Checked);
@@ -193,12 +207,48 @@ namespace SamplesCS.Tests
 				Assert.Equal(0.5, form.chartTemperature.ChartAreas[0].CursorX.Position);
 				Assert.Equal(new[] { "0.5", "25.00", "100.0" }, new[] { "textCursorTime", "textCursorTemperature", "textCursorDuty" }.Select(c => Ui.Text(form, c)));
 
-				Ui.Call(form, "btnConfig_Click");
-				using (var config = Application.OpenForms.OfType<Config>().Single())
-					config.IsCursorSelect.Checked = true;
+				Config config = Settings(form);
+				config.IsCursorSelect.Checked = true;
+				// Shown again, the settings keep the box ticked.
+				Ui.Call(Settings(form), "Config_Activated");
+				Assert.True(config.IsCursorSelect.Checked);
 				Click(form.chartTemperature, 1.0, 45.3);
-				Assert.Equal(45.3m, Ui.Get<NumericUpDown>(form, "textTarget").Value);
+				var target = Ui.Get<NumericUpDown>(form, "textTarget");
+				Assert.Equal(45.3m, target.Value);
 				Assert.Equal("1.0", Ui.Text(form, "textCursorTime"));
+
+				// During a run the target stays as it was at Start.
+				Ui.Call(form, "btnStart_Click");
+				Click(form.chartTemperature, 1.0, 50);
+				Assert.Equal(45.3m, target.Value);
+				Assert.False(target.Enabled);
+			}
+		}
+
+		[Fact]
+		public void OneSettingsDialogLoadsTheScrolledWindowUntilTheRunEndsAt3600()
+		{
+			using (var board = new Board("AD3 2.5\n"))
+			using (var form = Ui.Connect(new Form1(), board)) {
+				Config config = Settings(form);
+				Ui.Call(config, "Config_Activated");
+				config.textTimeEnd.Value = 70;
+				Ui.Call(form, "btnStart_Click");
+				Ticks(form, 141);
+				Axis time = form.chartDuty.ChartAreas[0].AxisX;
+				Assert.Equal(new[] { 70, 140.0 }, Range(time));
+				Assert.Same(config, Settings(form));
+				Ui.Call(config, "Config_Activated");
+				Assert.Equal(new[] { 70, 140m }, new[] { config.textTimeStart.Value, config.textTimeEnd.Value });
+
+				// The window stops at 3600 s, and there the run ends as Stop ends it.
+				form.m_dCountTime = 3599;
+				Ticks(form, 2);
+				Assert.Equal(new[] { 3530, 3600.0 }, Range(time));
+				Assert.False(form.m_blStartPwm);
+				Assert.True(Ui.Get<Button>(form, "btnStart").Enabled);
+				Ui.Call(config, "Config_Activated");
+				Assert.Equal(3530m, config.textTimeStart.Value);
 			}
 		}
 	}
