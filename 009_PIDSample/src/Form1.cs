@@ -368,6 +368,8 @@ namespace PIDSample
             double dCursorY = chart.ChartAreas[0].CursorY.Position;
             if (chart == chartTemperature && chart.ChartAreas[0].CursorY.IsUserEnabled && !double.IsNaN(dCursorY) && !m_blStartPwm)
                 textTarget.Value = Math.Max(textTarget.Minimum, Math.Min(textTarget.Maximum, (decimal)dCursorY));
+            //横のカーソル線はクリックした位置ではなく目標温度を示す
+            chartTemperature.ChartAreas[0].CursorY.Position = (double)textTarget.Value;
         }
 
         //カーソルの位置のボックスを更新

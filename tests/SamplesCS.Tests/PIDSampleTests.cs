@@ -221,6 +221,7 @@ namespace SamplesCS.Tests
 				Ui.Call(form, "btnStart_Click");
 				Click(form.chartTemperature, 1.0, 50);
 				Assert.Equal(45.3m, target.Value);
+				Assert.Equal(45.3, form.chartTemperature.ChartAreas[0].CursorY.Position);
 				Assert.False(target.Enabled);
 			}
 		}
