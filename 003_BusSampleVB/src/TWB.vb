@@ -541,7 +541,7 @@ Module TWB
 
     Declare Function TWB_ATFGetInfo Lib "TWB.dll" Alias "TWB_ATFGetInfoA" (ByRef FileName As String, ByRef pInfo As TWB_ATF_INFO) As Integer
 
-    Declare Function TWB_ATFUserCommand Lib "TWB.dll" (ByVal hDev As Integer, ByVal Command As Short, Optional ByVal Param1 As Integer = 0, Optional ByVal Param2 As Integer = 0, <MarshalAs(UnmanagedType.AsAny)> Optional ByVal pData As Object = Nothing, Optional ByVal nData As Integer = 0) As Integer
+    Declare Function TWB_ATFUserCommand Lib "TWB.dll" (ByVal hDev As IntPtr, ByVal Command As Short, Optional ByVal Param1 As Integer = 0, Optional ByVal Param2 As Integer = 0, <MarshalAs(UnmanagedType.AsAny)> Optional ByVal pData As Object = Nothing, Optional ByVal nData As Integer = 0) As Integer
 
     Declare Function TWB_ATFUserCommand Lib "TWB.dll" (ByVal hDev As IntPtr, ByVal Command As Short, ByVal Param1 As Integer, ByVal Param2 As Integer, ByVal pData As Byte(), ByVal nData As Integer) As Integer
 
