@@ -557,6 +557,8 @@ Module TWB
 
     Declare Function TWB_Read Lib "TWB.dll" (ByVal hDev As IntPtr, <Runtime.InteropServices.InAttribute(), Runtime.InteropServices.Out()> <MarshalAs(UnmanagedType.AsAny)> ByVal pData As Object, ByVal nData As Integer, ByRef pnRead As Integer) As Integer
 
+    Declare Function TWB_Read Lib "TWB.dll" (ByVal hDev As IntPtr, ByRef pData As UShort, ByVal nData As Integer, ByRef pnRead As UInteger) As Integer
+
     Declare Function TWB_GetQueueStatus Lib "TWB.dll" (ByVal hDev As IntPtr, ByRef pnQueue As Integer) As Integer
 
     Declare Function TWB_Purge Lib "TWB.dll" (ByVal hDev As IntPtr) As Integer

@@ -3,6 +3,7 @@ using System.Drawing;
 using System.Drawing.Imaging;
 using System.IO;
 using System.Linq;
+using System.Runtime.InteropServices;
 using System.Windows.Forms;
 using LCDTestViewSampleCS;
 using Xunit;
@@ -13,6 +14,9 @@ namespace SamplesCS.Tests
 	{
 		private const string FlashModePrompt = "デバイスをフラッシュ書換えモードで起動してください。";
 		private const string Done = "正常に終了しました。";
+
+		[DllImport("TWB.dll")]
+		private static extern uint TWB_ATFUserCommand(IntPtr hDev, ushort command, uint param1, uint param2, byte[] data, int n);
 
 		/// <summary>A 1-bit BMP, white but for one black pixel at (10, 19), or of another size.</summary>
 		internal static string Monochrome(Board board, int width = 128, int height = 64)
@@ -57,6 +61,12 @@ namespace SamplesCS.Tests
 				var expected = new byte[1024];
 				expected[2 * 128 + 10] = 0x08;
 				Assert.EndsWith("command=2 param1=0 param2=0 n=1024 data=" + BitConverter.ToString(expected).Replace('-', ' ') + " -> 0", board.Calls("TWB_ATFUserCommand").Last());
+
+				// The board's program answers a one-byte image with status 1, which is the next reply
+				// the form reads: it reports the error and disconnects.
+				TWB_ATFUserCommand(Ui.Get<IntPtr>(form, "m_hDev"), 2, 0, 0, new byte[1], 1);
+				Assert.Equal(new[] { "画像データの転送に失敗しました。TW_STATUS=FFFFFF01(HEX)" }, Ui.Run(() => Ui.Call(form, "btnTestView_Click")));
+				Assert.False(Ui.Get<Button>(form, "btnTestView").Enabled);
 				Ui.Call(form, "btnEnd_Click");
 				Assert.Single(board.Calls("TWB_Close"));
 			}

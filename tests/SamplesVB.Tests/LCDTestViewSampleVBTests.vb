@@ -2,6 +2,8 @@ Public Class LCDTestViewSampleVBTests
     Private Const FlashModePrompt As String = "デバイスをフラッシュ書換えモードで起動してください。"
     Private Const Done As String = "正常に終了しました。"
 
+    Private Declare Function TWB_ATFUserCommand Lib "TWB.dll" (ByVal hDev As IntPtr, ByVal command As Short, ByVal param1 As Integer, ByVal param2 As Integer, ByVal data As Byte(), ByVal n As Integer) As Integer
+
     ''' <summary>A 1-bit BMP, white but for one black pixel at (10, 19), or of another size.</summary>
     Private Shared Function Monochrome(ByVal board As Board, Optional ByVal width As Integer = 128, Optional ByVal height As Integer = 64) As String
         Dim stride As Integer = ((width + 31) \ 32) * 4
@@ -52,6 +54,12 @@ Public Class LCDTestViewSampleVBTests
             Next
             expected(2 * 128 + 10) = &HF7
             Assert.EndsWith("command=2 param1=0 param2=0 n=1024 data=" & BitConverter.ToString(expected).Replace("-"c, " "c) & " -> 0", board.Calls("TWB_ATFUserCommand").Last())
+
+            ' The board's program answers a one-byte image with status 1, which is the next reply the
+            ' form reads: it reports the error and disconnects.
+            TWB_ATFUserCommand(Ui.Get(Of IntPtr)(form, "m_hDev"), 2, 0, 0, New Byte(0) {}, 1)
+            Assert.Equal(New String() {"画像データの転送に失敗しました。TW_STATUS=FFFFFF01"}, Ui.Run(Sub() Ui.Call(form, "btnTestView_Click")))
+            Assert.False(Ui.Get(Of Button)(form, "btnTestView").Enabled)
             Ui.Call(form, "btnEnd_Click")
             Assert.Single(board.Calls("TWB_Close"))
         End Using

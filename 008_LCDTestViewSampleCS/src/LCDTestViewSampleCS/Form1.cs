@@ -135,7 +135,7 @@ namespace LCDTestViewSampleCS
                     throw new ApplicationException(this.GetErrMsg(tw_status));
 
                 // ユーザーコマンドの応答(転送プロトコル)を受信
-                tw_status = TWB.Read(m_hDev, tw_prot, 2);
+                tw_status = TWB.Read(m_hDev, out tw_prot, 2);
                 if (tw_status != TWB.STATUS.TW_OK)
                     throw new ApplicationException(this.GetErrMsg(tw_status));
 
@@ -197,7 +197,7 @@ namespace LCDTestViewSampleCS
                     throw new ApplicationException(this.GetErrMsg(tw_status));
 
                 // ユーザーコマンドの応答(転送プロトコル)を受信
-                tw_status = TWB.Read(m_hDev, tw_prot, 2);
+                tw_status = TWB.Read(m_hDev, out tw_prot, 2);
                 if (tw_status != TWB.STATUS.TW_OK)
                     throw new ApplicationException(this.GetErrMsg(tw_status));
 
@@ -351,7 +351,7 @@ namespace LCDTestViewSampleCS
                     throw new ApplicationException(this.GetErrMsg(tw_status));
 
                 // ユーザーコマンドの応答(転送プロトコル)を受信
-                tw_status = TWB.Read(m_hDev, tw_prot, 2);
+                tw_status = TWB.Read(m_hDev, out tw_prot, 2);
                 if (tw_status != TWB.STATUS.TW_OK)
                     throw new ApplicationException(this.GetErrMsg(tw_status));
 

@@ -544,6 +544,8 @@ namespace Galvivik.IO{
 		/// </summary>
 		[ DllImport(@"TWB.dll", EntryPoint="TWB_Read" ) ] 
 			public static extern STATUS Read(IntPtr hDev, [In, Out, MarshalAs( UnmanagedType.AsAny )] object pData, int nData, out int pRead);		
+		[ DllImport(@"TWB.dll", EntryPoint="TWB_Read" ) ] 
+			public static extern STATUS Read(IntPtr hDev, out ushort pData, int nData, out int pRead);
 
 		// Obtains the size of data in the communication buffer at console environment.
 		[ DllImport(@"TWB.dll", EntryPoint="TWB_GetQueueStatus" ) ] 
@@ -675,6 +677,10 @@ namespace Galvivik.IO{
 			// The count of bytes read is dropped, so the caller cannot tell how much of the buffer
 			// was filled.
 			return Read(hDev, pData, nData, out pRead);
+		}
+		static public STATUS Read(IntPtr hDev, out ushort pData, int nData){
+			int pRead;
+			return Read(hDev, out pData, nData, out pRead);
 		}
 		static public STATUS Write16(IntPtr hDev, [MarshalAs( UnmanagedType.AsAny )] object pData, int nWord){
 			int pnWritten;
