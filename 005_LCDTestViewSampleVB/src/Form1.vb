@@ -205,11 +205,13 @@ Public Class Form1
         If bmp.Width <> 128 Or bmp.Height <> 64 Then
             'サイズが異なっていたらエラーにする
             MsgBox("選択されたビットマップファイルの画像サイズは128×64ドットではありません。")
+            bmp.Dispose()
             Return
         End If
         If bmp.PixelFormat <> Imaging.PixelFormat.Format1bppIndexed Then
             'ピクセルフォーマットが1ビットではなかったらエラーにする
             MsgBox("選択されたビットマップファイルはモノクロではありません。")
+            bmp.Dispose()
             Return
         End If
 
@@ -278,6 +280,7 @@ Public Class Form1
 
         'ビットマップのロック解除
         bmp.UnlockBits(bmpLockData)
+        bmp.Dispose()
 
     End Sub
 

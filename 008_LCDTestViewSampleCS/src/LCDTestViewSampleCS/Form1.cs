@@ -261,11 +261,13 @@ namespace LCDTestViewSampleCS
             if (!(bmp.Width == 128 && bmp.Height == 64))
             {
                 MessageBox.Show("選択されたビットマップファイルの画像サイズは128×64ドットではありません。");
+                bmp.Dispose();
                 return;
             }
             if (bmp.PixelFormat != PixelFormat.Format1bppIndexed)
             {
                 MessageBox.Show("選択されたビットマップファイルはモノクロではありません。");
+                bmp.Dispose();
                 return;
             }
             txtFileName.Text = dlg.FileName;
@@ -287,6 +289,7 @@ namespace LCDTestViewSampleCS
             int nSize = bmp.Width * bmp.Height >> 3;
             byte[] bBuf = new byte[nSize];
             Marshal.Copy(bmpData.Scan0, bBuf, 0, nSize);
+            bmp.UnlockBits(bmpData);
 
             int iPageH = 0;
             for (int iCntH = 0; iCntH < bmp.Height >> 3; iCntH++)
@@ -324,6 +327,7 @@ namespace LCDTestViewSampleCS
             {
                 m_bImageData[nSize - i] &= 0x7F;
             }
+            bmp.Dispose();
         }
 
         /// <summary>
