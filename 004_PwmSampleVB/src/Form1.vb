@@ -165,6 +165,7 @@ Public Class Form1
         ' UpdateControlEnable above already sees m_hDev as zero, which disables every PWM control
         ' whatever m_blStart holds.
         m_blStart = False
+        Timer1.Enabled = False
     End Sub
 
     Private Sub CloseBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -304,6 +305,7 @@ Public Class Form1
                 m_textCur(i).Text = "0"
                 'パラメーターの設定
                 UpdatePwmParam(i)
+                If m_hDev = IntPtr.Zero Then Exit Sub
             End If
         Next
         '出力開始
@@ -350,7 +352,7 @@ Public Class Form1
         Dim hr As Integer
         For i As Integer = 0 To 2
             'パルス数指定が有効なら残存パルス数を読み込む（個別に出力停止がされた時に0になっているはず）
-            If m_chkNum(i).Checked = True Then
+            If m_chkPwm(i).Checked And m_chkNum(i).Checked Then
                 Dim Count As Integer
                 hr = TWB_TimerReadNumOfPulse(m_hDev, i, Count)
                 If hr <> 0 Then

@@ -1212,6 +1212,7 @@ namespace PwmSampleCS
 			IO.TWB.Close(m_hDev);
 			m_hDev = (IntPtr)0;
 			m_blStart = false;
+			timer1.Enabled = false;
 			Connect.Enabled = true;
 			AddressConnect.Enabled = true;
 			Disconnect.Enabled = false;
@@ -1363,6 +1364,8 @@ namespace PwmSampleCS
 					}
 					m_textCur[i].Text = "0";
 					UpdatePwmParam(i);
+					if (m_hDev == (IntPtr)0)
+						return;
 				}
 			}
 			IO.TWB.TimerStart(m_hDev, (IO.TWB.TIMER_BITS)bitMask);
@@ -1408,8 +1411,8 @@ namespace PwmSampleCS
 			IO.TWB.STATUS tw_status;
 
 			for(int i = 0; i < 3; ++ i) {
-				// Progress is read only for channels with a pulse count.
-				if(m_chkNum[i].Checked) {
+				// Progress is read only for channels in use with a pulse count.
+				if(m_chkPwm[i].Checked && m_chkNum[i].Checked) {
 					UInt32 Temp;
 					tw_status = IO.TWB.TimerReadNumOfPulse(m_hDev, i, out Temp);
 					if(tw_status != IO.TWB.STATUS.TW_OK) {

@@ -59,12 +59,13 @@ namespace SamplesCS.Tests
 			using (var board = new Board())
 			using (var form = Ui.Connect(new Form1(), board)) {
 				Ui.Get<CheckBox>(form, "chkPwm1").Checked = true;
-				Start(form);
+				Ui.Call(form, "btnStart_Click");
 				System.Threading.Thread.Sleep(50);
 				Ui.Call(form, "timer1_Tick");
 				Assert.True(Running(form));
 				Ui.Call(form, "Disconnect_Click");
 				AssertStopped(board);
+				Assert.False(Ui.Get<Timer>(form, "timer1").Enabled);
 				Ui.Call(form, "Connect_Click");
 				Assert.True(Ui.Get<Button>(form, "btnStart").Enabled);
 				Assert.False(Ui.Get<Button>(form, "btnStop").Enabled);

@@ -53,9 +53,10 @@ Public Class PwmSampleVBTests
             Ui.Call(form, "btnStop_Click")
             Assert.False(Running(form))
             AssertStopped(board)
-            Start(form)
+            Ui.Call(form, "btnStart_Click")
             Ui.Call(form, "Disconnect_Click")
             AssertStopped(board)
+            Assert.False(Ui.Get(Of Timer)(form, "Timer1").Enabled)
             Ui.Call(form, "Connect_Click")
             Assert.True(Ui.Get(Of Button)(form, "btnStart").Enabled)
         End Using
