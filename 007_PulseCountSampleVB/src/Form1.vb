@@ -198,7 +198,7 @@ Public Class Form1
                             'TIMER1,2のスタート
                             ret = TWB.TWB_TimerStart(m_hDev, TWB.TWB_TIMER_BITS.TIMER1 Or TWB.TWB_TIMER_BITS.TIMER2)
                             'PC0~3のスタート
-                            ret = TWB.TWB_PCStart(m_hDev, TWB.TWB_PC_BITS.PC_ALL)
+                            If ret = 0 Then ret = TWB.TWB_PCStart(m_hDev, TWB.TWB_PC_BITS.PC_ALL)
                             If ret = 0 Then
                                 '全チャンネル単相モードとして設定情報を保存する
                                 status = &H15
@@ -407,7 +407,7 @@ Public Class Form1
             ' Only the Timer2 bits (T2_MASK = &H3) are passed as the mask, where Initialize passes
             ' 255 for the whole byte, so the other channels' saved modes are not part of this
             ' write.
-            TWB.TWB_PortWrite(m_hDev, TWB.TWB_WPORT.USER_STATUS, T2_2PHASE, T2_MASK)
+            ret = TWB.TWB_PortWrite(m_hDev, TWB.TWB_WPORT.USER_STATUS, T2_2PHASE, T2_MASK)
         Else
             'Timer2は単相として使用します
             ret = TWB.TWB_TimerSetMode(m_hDev, 2, TWB.TWB_TIMER_MODE.COUNT_RISE)
@@ -416,11 +416,15 @@ Public Class Form1
                 MsgBox(GetErrMsg(ret), MsgBoxStyle.Critical)
                 Exit Sub
             End If
-            TWB.TWB_PortWrite(m_hDev, TWB.TWB_WPORT.USER_STATUS, T2_1PHASE, T2_MASK)
+            ret = TWB.TWB_PortWrite(m_hDev, TWB.TWB_WPORT.USER_STATUS, T2_1PHASE, T2_MASK)
         End If
 
         'スタート
-        TWB.TWB_TimerStart(m_hDev, TWB.TWB_TIMER_BITS.TIMER2)
+        If ret = 0 Then ret = TWB.TWB_TimerStart(m_hDev, TWB.TWB_TIMER_BITS.TIMER2)
+        If ret <> 0 Then
+            Disconnect_Click(Nothing, Nothing)
+            MsgBox(GetErrMsg(ret), MsgBoxStyle.Critical)
+        End If
 
     End Sub
 

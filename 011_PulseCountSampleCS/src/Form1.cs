@@ -883,6 +883,10 @@ namespace PulseCountSampleCS
 					return tw_status;
 				}
 				tw_status = TWB.TimerStart(m_hDev, TWB.TIMER_BITS.TIMER1 | TWB.TIMER_BITS.TIMER2);
+				if (tw_status != TWB.STATUS.TW_OK)
+				{
+					return tw_status;
+				}
 
 				bCntMode = PC01_1PHASE | PC23_1PHASE | T2_1PHASE;
 				// Mask 0xff writes the whole byte, replacing any earlier contents.
