@@ -15,8 +15,7 @@
  *   A started PWM channel armed with n pulses has n - floor(elapsed * frequency) left and stops
  *   by itself at 0; one without a count runs until its mode is set again.
  * - Serial channels SCI0 and SCI1 loop their output back: what SCIWrite sends waits in the same
- *   channel's receive queue. SCIReadStatus reports at most 128 waiting bytes at a time, the size
- *   of the board's receive buffer; the rest follows at the next call.
+ *   channel's receive queue, whose length SCIReadStatus reports; SCIRead takes up to n bytes of it.
  * - Program and console: ATFDownload needs a readable file; before it, user commands answer
  *   TW_ATF_STATUS. Each user command queues a 2-byte status word (0: done) for the next Read;
  *   command 2 with 1024 bytes is the LCD image (8 pages of 128 column bytes). Read with nothing
@@ -71,7 +70,6 @@
 #define PC_COUNT_SINGLE    3
 
 #define SCI_QUEUE   4096
-#define SCI_RECEIVE 128
 
 #define LCD_BYTES   1024
 #define FLASH_BLOCK 0x1000
@@ -764,7 +762,7 @@ uint32_t TWB_SCIReadStatus(intptr_t h, int ch, unsigned char *line, int *waiting
 	if ((b = sci_board(h, ch, &status)) == NULL)
 		return trace_end(status);
 	*line = 0;
-	*waiting = b->sci[ch].length < SCI_RECEIVE ? b->sci[ch].length : SCI_RECEIVE;
+	*waiting = b->sci[ch].length;
 	trace("n=%d", *waiting);
 	return trace_end(TW_OK);
 }

@@ -491,10 +491,16 @@ namespace SerialSampleCS
             if (rx_status != 0)
             {
                 //受信を行う
-                Galvivik.IO.TWB.SCIRead(m_hDev, SCI_CH, ArrayRecv, rx_status, out rx_count);
+                tw_status = Galvivik.IO.TWB.SCIRead(m_hDev, SCI_CH, ArrayRecv, Math.Min(rx_status, ArrayRecv.Length), out rx_count);
+                if (tw_status != 0)
+                {
+                    Disconnect_Click(null, null);
+                    ErrMsgBox(GetErrMsg(tw_status));
+                    return;
+                }
 
                 //SJIS変換用は932
-                strRecv = System.Text.Encoding.GetEncoding(932).GetString(ArrayRecv);
+                strRecv = System.Text.Encoding.GetEncoding(932).GetString(ArrayRecv, 0, rx_count);
             }
             else
             {

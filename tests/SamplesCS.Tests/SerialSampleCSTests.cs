@@ -26,6 +26,12 @@ namespace SamplesCS.Tests
 				Assert.True(Ui.Get<Button>(form, "btnSend").Enabled);
 				Assert.Equal("Hello 日本語\r\n", SendAndReceive(form, "Hello 日本語\r\n"));
 				Assert.Contains("ch=0 n=14 data=48 65 6C 6C 6F 20 93 FA 96 7B 8C EA 0D 0A", board.Calls("TWB_SCIWrite").Single());
+
+				// More than the receive buffer holds arrives whole over the next ticks.
+				string line = string.Concat(Enumerable.Repeat("0123456789", 20));
+				SendAndReceive(form, line);
+				Ui.Call(form, "timer1_Tick");
+				Assert.Equal(line, Ui.Text(form, "textRecv"));
 				Ui.Call(form, "CloseBtn_Click");
 				Assert.Single(board.Calls("TWB_Close"));
 			}
