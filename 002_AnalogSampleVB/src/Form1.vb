@@ -13,7 +13,7 @@ Public Class Form1
             MsgBox("装置番号は0-65535の範囲で入力してください。", MsgBoxStyle.Critical)
             Return
         End If
-        TWB.TWB_Open(m_hDev, Nothing, num, CType(&HFF000001, TWB.TWB_OPEN_OPT))
+        TWB.TWB_Open(m_hDev, Nothing, num, TWB.TWB_OPEN_OPT.IF_ANY Or TWB.TWB_OPEN_OPT.LIST_UPDATE)
 
         ' Success is judged only by the handle being non-zero after the open call.
         If (m_hDev <> IntPtr.Zero) Then
@@ -38,7 +38,7 @@ Public Class Form1
 
     Private Sub AddressConnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddressConnect.Click
         If (m_hDev <> IntPtr.Zero) Then Return
-        TWB.TWB_OpenByAddress(m_hDev, textAddress.Text, CType(&HFF000001, TWB.TWB_OPEN_OPT))
+        TWB.TWB_OpenByAddress(m_hDev, textAddress.Text, TWB.TWB_OPEN_OPT.IF_ANY Or TWB.TWB_OPEN_OPT.LIST_UPDATE)
 
         If (m_hDev <> IntPtr.Zero) Then
             ' 正常に接続できた場合は接続を有効にする

@@ -23,7 +23,7 @@ Public Class Form1
         End If
 
         ' Success is judged by m_hDev becoming non-zero, not by a return code.
-        TWB.TWB_Open(m_hDev, Nothing, number, &HFF000001)
+        TWB.TWB_Open(m_hDev, Nothing, number, TWB.TWB_OPEN_OPT.IF_ANY Or TWB.TWB_OPEN_OPT.LIST_UPDATE)
         If m_hDev <> System.IntPtr.Zero Then
             ' While connected, only Disconnect stays enabled.
             Connect.Enabled = False
@@ -40,7 +40,7 @@ Public Class Form1
             Exit Sub
         End If
 
-        TWB.TWB_OpenByAddress(m_hDev, textAddress.Text, &HFF000001)
+        TWB.TWB_OpenByAddress(m_hDev, textAddress.Text, TWB.TWB_OPEN_OPT.IF_ANY Or TWB.TWB_OPEN_OPT.LIST_UPDATE)
         If m_hDev <> System.IntPtr.Zero Then
             Connect.Enabled = False
             AddressConnect.Enabled = False

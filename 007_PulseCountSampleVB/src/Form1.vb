@@ -46,7 +46,7 @@ Public Class Form1
         End If
 
         'デバイスのオープン
-        TWB.TWB_Open(m_hDev, Nothing, number, &HFF000001)
+        TWB.TWB_Open(m_hDev, Nothing, number, TWB.TWB_OPEN_OPT.IF_ANY Or TWB.TWB_OPEN_OPT.LIST_UPDATE)
 
         '接続成功時の処理
         If m_hDev <> IntPtr.Zero Then
@@ -91,7 +91,7 @@ Public Class Form1
         End If
 
         'デバイスのオープン
-        TWB.TWB_OpenByAddress(m_hDev, textAddress.Text, &HFF000001)
+        TWB.TWB_OpenByAddress(m_hDev, textAddress.Text, TWB.TWB_OPEN_OPT.IF_ANY Or TWB.TWB_OPEN_OPT.LIST_UPDATE)
 
         'オープンが成功していたら初期化
         If m_hDev <> IntPtr.Zero Then

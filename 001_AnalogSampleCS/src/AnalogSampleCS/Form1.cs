@@ -43,9 +43,7 @@ namespace AnalogSampleCS
 				return;
 			}
 
-			TWB.OPEN_OPT opts = (TWB.OPEN_OPT)0xFF000001u;
-
-			TWB.Open(out m_hDev, null, Number, opts);
+			TWB.Open(out m_hDev, null, Number, TWB.OPEN_OPT.IF_ANY | TWB.OPEN_OPT.LIST_UPDATE);
 
 			if (m_hDev == IntPtr.Zero) {
 				ErrMsgBox("デバイスに接続できません。");

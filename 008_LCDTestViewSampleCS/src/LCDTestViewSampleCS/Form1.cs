@@ -105,7 +105,7 @@ namespace LCDTestViewSampleCS
             }
 
             // 指定されたデバイスを見つける
-            TWB.Open(out m_hDev, null, nNumber, (TWB.OPEN_OPT)0xFF000001);
+            TWB.Open(out m_hDev, null, nNumber, TWB.OPEN_OPT.IF_ANY | TWB.OPEN_OPT.LIST_UPDATE);
             if (m_hDev == IntPtr.Zero)
             {
                 ErrMsgBox("デバイスが見つかりませんでした。");
