@@ -94,7 +94,7 @@ Public Class Form1
             If ret <> 0 Then Throw New ApplicationException(GetErrMsg(ret))
             ' Setting the top 24 bits sets a device-reported error apart from a library return
             ' code, so err=5 shows as TW_STATUS=FFFFFF05.
-            If (err <> 0) Then Throw New ApplicationException(GetErrMsg(&HFFFFFF00 Or err))
+            If (err <> 0) Then Throw New ApplicationException(GetErrMsg(TWB.TW_USER_ERR Or err))
 
             'ATFファイルのダウンロードが完了
             textFileName.Text = ""
@@ -147,7 +147,7 @@ Public Class Form1
             Dim err As UShort
             ret = TWB.TWB_Read(m_hDev, err, 2, readSize)
             If ret <> 0 Then Throw New ApplicationException(GetErrMsg(ret))
-            If (err <> 0) Then Throw New ApplicationException(GetErrMsg(&HFFFFFF00 Or err))
+            If (err <> 0) Then Throw New ApplicationException(GetErrMsg(TWB.TW_USER_ERR Or err))
 
             'ATFファイルのダウンロードが完了
             textFileName.Text = ""
@@ -304,7 +304,7 @@ Public Class Form1
             Dim err As UShort
             ret = TWB.TWB_Read(m_hDev, err, 2, readSize)
             If ret <> 0 Then Throw New ApplicationException(GetErrMsg(ret))
-            If (err <> 0) Then Throw New ApplicationException(GetErrMsg(&HFFFFFF00 Or err))
+            If (err <> 0) Then Throw New ApplicationException(GetErrMsg(TWB.TW_USER_ERR Or err))
         Catch ex As Exception
             btnDisconnect_Click(Nothing, Nothing)
             MsgBox(String.Format("画像データの転送に失敗しました。{0}", ex.Message), MsgBoxStyle.Critical)

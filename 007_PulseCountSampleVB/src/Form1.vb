@@ -201,9 +201,8 @@ Public Class Form1
                             If ret = 0 Then ret = TWB.TWB_PCStart(m_hDev, TWB.TWB_PC_BITS.PC_ALL)
                             If ret = 0 Then
                                 '全チャンネル単相モードとして設定情報を保存する
-                                status = &H15
-                                ' &H15 = T2_1PHASE Or PC01_1PHASE Or PC23_1PHASE (&H1 + &H4 +
-                                ' &H10). The mask of 255 writes the whole byte.
+                                status = T2_1PHASE Or PC01_1PHASE Or PC23_1PHASE
+                                ' The mask of 255 writes the whole byte.
                                 ret = TWB.TWB_PortWrite(m_hDev, TWB.TWB_WPORT.USER_STATUS, status, 255)
                                 radT2Single.Checked = True
                                 radPC01Single.Checked = True

@@ -141,7 +141,7 @@ namespace LCDTestViewSampleCS
 
                 // 転送プロトコルが0(成功)ではない場合はエラー
                 if (tw_prot != 0)
-                    throw new ApplicationException(this.GetErrMsg((TWB.STATUS)(0xFFFFFF00 | tw_prot)));
+                    throw new ApplicationException(this.GetErrMsg(TWB.STATUS.TW_USER_ERR | (TWB.STATUS)tw_prot));
 
                 // ファイル名を消す
                 txtFileName.Text = "";
@@ -203,7 +203,7 @@ namespace LCDTestViewSampleCS
 
                 // 転送プロトコルが0(成功)ではない場合はエラー
                 if (tw_prot != 0)
-                    throw new ApplicationException(this.GetErrMsg((TWB.STATUS)(0xFFFFFF00 | tw_prot)));
+                    throw new ApplicationException(this.GetErrMsg(TWB.STATUS.TW_USER_ERR | (TWB.STATUS)tw_prot));
 
                 // ファイル名を消す
                 txtFileName.Text = "";
@@ -361,7 +361,7 @@ namespace LCDTestViewSampleCS
 
                 // 転送プロトコルが0(成功)ではない場合はエラー
                 if (tw_prot != 0)
-                    throw new ApplicationException(this.GetErrMsg((TWB.STATUS)(0xFFFFFF00 | tw_prot)));
+                    throw new ApplicationException(this.GetErrMsg(TWB.STATUS.TW_USER_ERR | (TWB.STATUS)tw_prot));
             }
             catch (Exception ex)
             {
