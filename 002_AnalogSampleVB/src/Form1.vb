@@ -99,13 +99,13 @@ Public Class Form1
         If (err <> 0) Then
             Return err
         End If
-        trackDA0.Value = CType(data, Integer)
+        trackDA0.Value = data
 
         err = TWB.TWB_PortRead(m_hDev, TWB.TWB_RPORT.DA1, data)
         If (err <> 0) Then
             Return err
         End If
-        trackDA1.Value = CType(data, Integer)
+        trackDA1.Value = data
         Return 0
     End Function
 

@@ -78,8 +78,7 @@ Public Class Form1
 
     Private Function GetErrMsg(ByVal err As Integer) As String
         ' X8 pads to 8 hex digits, e.g. -1 gives "FFFFFFFF".
-        Dim msg As String = String.Format("エラーが発生しました。TW_STATUS = {0:X8}", err)
-        Return msg
+        Return String.Format("エラーが発生しました。TW_STATUS = {0:X8}", err)
     End Function
 
     'タイマールーチン

@@ -161,9 +161,7 @@ Public Class Form1
     ) As String
 
         ' For example, err = 255 prints as 000000FF and err = -1 as FFFFFFFF.
-        Dim msg As String = String.Format("エラーが発生しました。TW_STATUS = {0:X8}", err)
-
-        Return msg
+        Return String.Format("エラーが発生しました。TW_STATUS = {0:X8}", err)
     End Function
 
     '初期化

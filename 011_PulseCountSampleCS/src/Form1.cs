@@ -762,9 +762,6 @@ namespace PulseCountSampleCS
 		{
 			if (m_hDev != IntPtr.Zero) return;
 
-			// Opening by number is exclusive. Opening by address below is not.
-			TWB.OPEN_OPT openOpt = TWB.OPEN_OPT.IF_ANY | TWB.OPEN_OPT.OPEN_EXCLUSIVE;
-
 			int devNumber;
 			if (!Int32.TryParse(textNumber.Text, out devNumber))
 			{
@@ -777,7 +774,8 @@ namespace PulseCountSampleCS
 				ErrMsgBox("装置番号は0-65535の範囲で入力してください。");
 				return;
 			}
-			TWB.Open(out m_hDev, null, devNumber, openOpt);
+			// Opening by number is exclusive. Opening by address below is not.
+			TWB.Open(out m_hDev, null, devNumber, TWB.OPEN_OPT.IF_ANY | TWB.OPEN_OPT.OPEN_EXCLUSIVE);
 			if (m_hDev == IntPtr.Zero)
 			{
 				ErrMsgBox("デバイスが見つかりませんでした。");
@@ -803,9 +801,7 @@ namespace PulseCountSampleCS
 		{
 			if (m_hDev != IntPtr.Zero) return;
 
-			TWB.OPEN_OPT openOpt = TWB.OPEN_OPT.IF_ANY;
-
-			TWB.OpenByAddress(out m_hDev, textAddress.Text, openOpt);
+			TWB.OpenByAddress(out m_hDev, textAddress.Text, TWB.OPEN_OPT.IF_ANY);
 			if (m_hDev == IntPtr.Zero)
 			{
 				ErrMsgBox("デバイスが見つかりませんでした。");

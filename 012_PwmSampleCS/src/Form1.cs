@@ -118,7 +118,7 @@ namespace PwmSampleCS
 			//
 			InitializeComponent();
 
-			m_hDev = (IntPtr)0;
+			m_hDev = IntPtr.Zero;
 			// These defaults match the initial designer values (10000, 50.0, 0.0, 1). FromText
 			// restores the text boxes from these values when input is rejected.
 			m_Freq[0] = 10000; m_Freq[1] = 10000; m_Freq[2] = 10000;
@@ -1125,7 +1125,7 @@ namespace PwmSampleCS
 			int device_number;
 
 			// Already connected; opening again would overwrite the handle without closing it.
-			if (m_hDev != (IntPtr)0)
+			if (m_hDev != IntPtr.Zero)
 				return;
 
 			if (int.TryParse(textNumber.Text, out device_number) == false) {
@@ -1141,7 +1141,7 @@ namespace PwmSampleCS
 
 			// Open reports failure here only through a zero handle; its return value is not
 			// checked.
-			if(m_hDev == (IntPtr)0) {
+			if(m_hDev == IntPtr.Zero) {
 				ErrMsgBox("デバイスが見つかりませんでした。");
 				return;
 			}
@@ -1165,11 +1165,11 @@ namespace PwmSampleCS
 		/// </summary>
 		private void AddressConnect_Click(object sender, EventArgs e)
 		{
-			if (m_hDev != (IntPtr)0)
+			if (m_hDev != IntPtr.Zero)
 				return;
 			//ハンドルの取得
 			IO.TWB.OpenByAddress(out m_hDev, textAddress.Text, IO.TWB.OPEN_OPT.IF_ANY);
-			if(m_hDev == (IntPtr)0) {
+			if(m_hDev == IntPtr.Zero) {
 				ErrMsgBox("デバイスが見つかりませんでした。");
 				return;
 			}
@@ -1192,7 +1192,7 @@ namespace PwmSampleCS
 		/// </summary>
 		private void Disconnect_Click(object sender, EventArgs e)
 		{
-			if (m_hDev == (IntPtr)0)
+			if (m_hDev == IntPtr.Zero)
 				return;
 			if(m_blStart == true) {
 				// Same port write and direction as in btnStop_Click, followed by disabling all
@@ -1210,7 +1210,7 @@ namespace PwmSampleCS
 
 			//ハンドルをリリース
 			IO.TWB.Close(m_hDev);
-			m_hDev = (IntPtr)0;
+			m_hDev = IntPtr.Zero;
 			m_blStart = false;
 			timer1.Enabled = false;
 			Connect.Enabled = true;
@@ -1235,19 +1235,19 @@ namespace PwmSampleCS
 		{
 			// Start is enabled only when connected and idle, and Stop only when connected and
 			// running.
-			if(m_hDev != (IntPtr)0 && m_blStart == false)
+			if(m_hDev != IntPtr.Zero && m_blStart == false)
 				btnStart.Enabled = true;
 			else
 				btnStart.Enabled = false;
 
-			if(m_hDev != (IntPtr)0 && m_blStart == true)
+			if(m_hDev != IntPtr.Zero && m_blStart == true)
 				btnStop.Enabled = true;
 			else
 				btnStop.Enabled = false;
 
 			for(int i = 0; i < 3; ++ i) {
 				//チェック ボックス チェック状態
-				if(m_hDev != (IntPtr)0 && m_blStart == false) {
+				if(m_hDev != IntPtr.Zero && m_blStart == false) {
 					m_chkPwm[i].Enabled = true;
 					m_chkNum[i].Enabled = true;
 				} else {
@@ -1256,7 +1256,7 @@ namespace PwmSampleCS
 				}
 
 				//パルス間隔
-				if(m_hDev != (IntPtr)0 && m_chkPwm[i].Checked) {
+				if(m_hDev != IntPtr.Zero && m_chkPwm[i].Checked) {
 					m_trackFreq[i].Enabled = true;
 					m_trackDuty[i].Enabled = true;
 					m_textFreq[i].Enabled = true;
@@ -1364,7 +1364,7 @@ namespace PwmSampleCS
 					}
 					m_textCur[i].Text = "0";
 					UpdatePwmParam(i);
-					if (m_hDev == (IntPtr)0)
+					if (m_hDev == IntPtr.Zero)
 						return;
 				}
 			}
@@ -1405,7 +1405,7 @@ namespace PwmSampleCS
 
 		private void timer1_Tick(object sender, EventArgs e)
 		{
-			if(m_hDev == (IntPtr)0)
+			if(m_hDev == IntPtr.Zero)
 				return;
 
 			IO.TWB.STATUS tw_status;
@@ -1437,7 +1437,7 @@ namespace PwmSampleCS
 
 			// No timer status bit set means no channel is still running, so output is stopped the
 			// same way the Stop button does it.
-			if((int)TimerBits == 0)
+			if(TimerBits == 0)
 				btnStop_Click(null, null);
 		}
 
