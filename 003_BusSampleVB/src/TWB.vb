@@ -545,7 +545,7 @@ Module TWB
 
     Declare Function TWB_ATFUserCommand Lib "TWB.dll" (ByVal hDev As IntPtr, ByVal Command As Short, ByVal Param1 As Integer, ByVal Param2 As Integer, ByVal pData As Byte(), ByVal nData As Integer) As Integer
 
-    Declare Function TWB_ATFDownload Lib "TWB.dll" Alias "TWB_ATFDownloadA" (ByVal hDev As IntPtr, <MarshalAs(UnmanagedType.LPStr)> ByVal FilaName As String, <MarshalAs(UnmanagedType.LPStr)> Optional ByVal Reserve As String = Nothing) As Integer
+    Declare Function TWB_ATFDownload Lib "TWB.dll" Alias "TWB_ATFDownloadA" (ByVal hDev As IntPtr, <MarshalAs(UnmanagedType.LPStr)> ByVal FileName As String, <MarshalAs(UnmanagedType.LPStr)> Optional ByVal Reserve As String = Nothing) As Integer
 
     Declare Function TWB_PortBWrite Lib "TWB.dll" (ByVal hDev As IntPtr, ByVal Port As Integer, <MarshalAs(UnmanagedType.AsAny)> ByVal pData As Object, ByVal nData As Integer, Optional ByVal Inc As Integer = 1, Optional ByVal Dma As Integer = 0) As Integer
 

@@ -29,7 +29,7 @@ namespace PortSampleCS {
     }
 
     private void Connect_Click(object sender, EventArgs e) {
-      int wUint = 0;
+      int number = 0;
 
       // This ignores a second click while a device is already open, so the open handle is not
       // overwritten and lost.
@@ -37,20 +37,20 @@ namespace PortSampleCS {
         return;
       }
 
-      if (!int.TryParse(textNumber.Text, out wUint)) {
+      if (!int.TryParse(textNumber.Text, out number)) {
         ErrMsgBox("装置番号に数値を入力してください。");
         return;
       }
 
       // Both bounds are checked because the text can parse as a negative number.
-      if (wUint < 0 | wUint > + 65535) {
+      if (number < 0 | number > 65535) {
         ErrMsgBox("装置番号は0-65535の範囲で入力してください。");
         return;
       }
 
       TWB.Open(out m_hDev,
                null,
-               wUint,
+               number,
                TWB.OPEN_OPT.IF_USB | TWB.OPEN_OPT.IF_USB_BOOT_PERIOD | TWB.OPEN_OPT.IF_USB_NOWAIT);
 
       // Success is judged only by whether the handle came back non-zero.

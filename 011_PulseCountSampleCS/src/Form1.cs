@@ -1123,47 +1123,47 @@ namespace PulseCountSampleCS
 		private void timer1_Tick(object sender, System.EventArgs e)
 		{
 			TWB.STATUS tw_status;
-			// Sized for PC0 to PC3. The read is passed pval[0], and pval[1] to pval[3] are used
-			// afterwards.
-			int[] pval = new int[4];
-			ushort wtCount;
+			// Sized for PC0 to PC3. The read is passed pcCnt[0], and pcCnt[1] to pcCnt[3] are
+			// used afterwards.
+			int[] pcCnt = new int[4];
+			ushort timerCnt1;
 			// Timer 2 is read as a signed short, so a raw 0xFFFF shows as -1. Timer 1 is read as
 			// an unsigned ushort in the range 0 to 65535.
-			short intCount;
+			short timerCnt2;
 
 			if (m_hDev == IntPtr.Zero) return;
 
 			try
 			{
-				tw_status = TWB.PCReadCnt(m_hDev, TWB.PC_BITS.PC_ALL, out pval[0]);
+				tw_status = TWB.PCReadCnt(m_hDev, TWB.PC_BITS.PC_ALL, out pcCnt[0]);
 				if (tw_status != TWB.STATUS.TW_OK)
 				{
 					// Every read failure is funneled into one catch that disconnects and reports.
 					throw new System.ApplicationException(GetErrMsg(tw_status));
 				}
-				textPC0.Text = pval[0].ToString();       // ソフトウェア・カウンタ PC#0 の値を表示
-				textPC1.Text = pval[1].ToString();       // ソフトウェア・カウンタ PC#1 の値を表示
-				textPC2.Text = pval[2].ToString();       // ソフトウェア・カウンタ PC#2 の値を表示
-				textPC3.Text = pval[3].ToString();       // ソフトウェア・カウンタ PC#3 の値を表示
+				textPC0.Text = pcCnt[0].ToString();       // ソフトウェア・カウンタ PC#0 の値を表示
+				textPC1.Text = pcCnt[1].ToString();       // ソフトウェア・カウンタ PC#1 の値を表示
+				textPC2.Text = pcCnt[2].ToString();       // ソフトウェア・カウンタ PC#2 の値を表示
+				textPC3.Text = pcCnt[3].ToString();       // ソフトウェア・カウンタ PC#3 の値を表示
 				// The label above this field calls the sum the two-phase count.
-				textPC01.Text = (pval[0] + pval[1]).ToString();    // ソフトウェア・カウンタ PC#0-PC#1 の値を表示
-				textPC23.Text = (pval[2] + pval[3]).ToString();    // ソフトウェア・カウンタ PC#2-PC#3 の値を表示
+				textPC01.Text = (pcCnt[0] + pcCnt[1]).ToString();    // ソフトウェア・カウンタ PC#0-PC#1 の値を表示
+				textPC23.Text = (pcCnt[2] + pcCnt[3]).ToString();    // ソフトウェア・カウンタ PC#2-PC#3 の値を表示
 
-				tw_status = TWB.TimerReadCnt(m_hDev, 1, out wtCount);
+				tw_status = TWB.TimerReadCnt(m_hDev, 1, out timerCnt1);
 				if (tw_status != TWB.STATUS.TW_OK)
 				{
 					throw new System.ApplicationException(GetErrMsg(tw_status));
 				}
 
-				textTimer1.Text = wtCount.ToString();
+				textTimer1.Text = timerCnt1.ToString();
 
-				tw_status = TWB.TimerReadCnt(m_hDev, 2, out intCount);
+				tw_status = TWB.TimerReadCnt(m_hDev, 2, out timerCnt2);
 				if (tw_status != TWB.STATUS.TW_OK)
 				{
 					throw new System.ApplicationException(GetErrMsg(tw_status));
 				}
 
-				textTimer2.Text = intCount.ToString();
+				textTimer2.Text = timerCnt2.ToString();
 			}
 			catch (System.ApplicationException exp)
 			{

@@ -1413,8 +1413,8 @@ namespace PwmSampleCS
 			for(int i = 0; i < 3; ++ i) {
 				// Progress is read only for channels in use with a pulse count.
 				if(m_chkPwm[i].Checked && m_chkNum[i].Checked) {
-					UInt32 Temp;
-					tw_status = IO.TWB.TimerReadNumOfPulse(m_hDev, i, out Temp);
+					UInt32 Count;
+					tw_status = IO.TWB.TimerReadNumOfPulse(m_hDev, i, out Count);
 					if(tw_status != IO.TWB.STATUS.TW_OK) {
 						Disconnect_Click(null, null);
 						ErrMsgBox(GetErrMsg(tw_status));
@@ -1422,8 +1422,8 @@ namespace PwmSampleCS
 					}
 					// The count set at start minus the value read back is the pulse total shown.
 					// For example, 100 set and 30 read gives 70.
-					Temp = m_Num[i] - Temp;
-					m_textCur[i].Text = Temp.ToString();
+					Count = m_Num[i] - Count;
+					m_textCur[i].Text = Count.ToString();
 				}
 			}
 
